@@ -19,23 +19,6 @@ Partial Class Console
     Inherits System.Windows.Forms.Form
 
 
-    Const AanmeldenPC As Integer = &HFF         ' 255
-    Const AfmeldenPC As Integer = &HFE          ' 254
-    Const StatusIntercom As Integer = &HFD      ' 253
-    Const StatusInput As Integer = &HFC         ' 252
-    Const DataLine As Integer = &HFB            ' 251
-    Const RegelIndex As Integer = &HFA          ' 250
-    Const PCInfo As Integer = &HF9              ' 249
-    Const CheckPCConnect As Integer = &HF7      ' 247
-    Const ServerDown As Integer = &HF6          ' 246
-    Const SetRelay As Integer = &HF5            ' 245
-    Const RemoveCallerInList As Integer = &HF4  ' 244
-    Const LicenseData As Integer = &HF3         ' 243
-    Const UserData As Integer = &HF2            ' 242
-    Const IOData As Integer = &HF1              ' 241
-    Const Post2 As Integer = &H1C               ' 28
-
-    Const Active As Integer = &H1               ' 1
     Public Sub StopAudioServer()
         With Config
             .ipServer.Active = False

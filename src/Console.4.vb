@@ -14,9 +14,6 @@ Imports System.Security.Cryptography
 
 Partial Class Console
     Inherits System.Windows.Forms.Form
-    Private Const AanmeldenPC As Integer = &HFF '255
-    Private Const DataLine As Integer = &HFB '251
-    Private Const InterfaceWebPort As Integer = Post2 - 10
 
     Public Sub IconButton4_MouseDown(sender As Object, e As MouseEventArgs) Handles IconButton4.MouseDown
         ' The upper bound Post7 + 7 = 19 gives indices 0 to 19, the same 20 bytes as the literal

@@ -113,7 +113,6 @@ Partial Class Console
 
     'SPECIAL NOTE!!!!! If we do implement PS/2 keys for this console we will have to add Shift Button 
     '                  support.
-    Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Integer) As Short
 
     Dim LockBusy As Boolean = False
 

@@ -21,11 +21,6 @@ Partial Public Class LargeConsole
     Private SPStartupFlag As Boolean = True
     Private MovePos As Integer = 0
     Private ConnByKey As Boolean = False
-    ''' <summary>
-    ''' GetAsyncKeyState returns a Short whose sign bit is set while the key is held down at the
-    ''' moment of the call. This does not depend on this form's message queue.
-    ''' </summary>
-    Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Integer) As Short
 
     ''' <summary>
     ''' Every control field stays Nothing until InitializeComponent runs, so no code may touch them

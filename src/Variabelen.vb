@@ -112,8 +112,4 @@ Module Variabelen
     Public SpeedButtonLocked As Boolean
     Public PinLock As Boolean
     Public IPAMClient As New Net.Sockets.TcpClient
-    ''' <summary>
-    ''' Calls ANSI MessageBoxA, so text is converted to the system code page.
-    ''' </summary>
-    Public Declare Function MessageBox Lib "user32" Alias "MessageBoxA" (ByVal hwnd As Integer, ByVal lpText As String, ByVal lpCaption As String, ByVal wType As Integer) As Integer
 End Module

@@ -13,6 +13,9 @@ Imports VCProX
 Partial Friend Class Console
     Inherits System.Windows.Forms.Form
 
+    ' Where the data directory is kept (DATADIR_CLIENT); Config.DestinationDir stores it here too.
+    Friend Const RegistratieSleutel As String = "HKEY_CLASSES_ROOT\SOLTANOR\Registration"
+
     Private Sub Console_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim I, J, F, K, L, M, N, O, P, Q, R, S, T, U, W, X, V As Integer
         Dim TimerVar2, TimerVar1 As DateTime
@@ -31,7 +34,7 @@ Partial Friend Class Console
 
         ' If the key or value is absent, the result is Nothing. An empty string also compares
         ' equal to Nothing here, so both fall back to the application folder.
-        CheckDataPath = My.Computer.Registry.GetValue("HKEY_CLASSES_ROOT\SOLTANOR\Registration", "DATADIR_CLIENT", Nothing)
+        CheckDataPath = My.Computer.Registry.GetValue(RegistratieSleutel, "DATADIR_CLIENT", Nothing)
 
         If CheckDataPath <> Nothing Then
             If My.Computer.FileSystem.DirectoryExists(CheckDataPath) = True Then
@@ -43,7 +46,7 @@ Partial Friend Class Console
                 Try
                     ' Writing under HKEY_CLASSES_ROOT usually needs elevated rights. If it fails,
                     ' the message is shown and the fallback folder is still used.
-                    My.Computer.Registry.SetValue("HKEY_CLASSES_ROOT\SOLTANOR\Registration", "DATADIR_CLIENT", My.Application.Info.DirectoryPath)
+                    My.Computer.Registry.SetValue(RegistratieSleutel, "DATADIR_CLIENT", My.Application.Info.DirectoryPath)
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
@@ -79,6 +82,7 @@ Partial Friend Class Console
         Config.AddLog("Programma opgestart", "N.V.T.")
 
         SplashScreen.Show()
+        SplashTimer.Enabled = True ' SplashTimer_Tick closes the splash after 7 s
 
         'Set all label captions
         Config.ComRadio1.Enabled = False
@@ -519,6 +523,7 @@ Partial Friend Class Console
 
         ' The timer was switched off before the grids were reset and comes back only once the
         ' configuration is loaded.
+        AddHandler Config.DataTxtTimer.Tick, AddressOf DataTxtTimer_Tick
         Config.DataTxtTimer.Enabled = True
 
         BusyScreen.Close()
@@ -607,57 +612,8 @@ PCAanmelden:
             Loop
         End If
 
-        ' The loop repeats until the login gives a license starting with "Lic" or gives "Cancel".
-        ' A server reset goes back to the NoServerIP dialog. Any tag other than "Demo" or "Fault"
-        ' restarts registration at PCAanmelden. "Demo" or "Fault" shows the login again.
-        Do
-            Login.ShowDialog()
-
-            If ResetServer = True Then
-
-                ResetServer = False
-
-                NoServerIP.ShowDialog()
-
-                If NoServerIP.Tag <> "Demo" And NoServerIP.Tag <> "Fault" Then
-                    Config.DataServerAbort_Click(Nothing, Nothing)
-                    WaitDoevents(500)
-                    GoTo PCAanmelden
-                End If
-            Else
-                ' Any license beginning with "Lic" opens the console. Anything else, apart from
-                ' "Cancel", is cleared and the login is shown again.
-                If Microsoft.VisualBasic.Left(CurrentLicense, 3) = "Lic" Then
-                    Me.Enabled = True 'Toegang tot de CnsoleScherm
-                    Config.AddLog("Gebruiker [" & CurrentUser & "] aangemeld", "N.V.T.")
-                    Config.SendUserLogin(CurrentUser, True)
-                    Exit Do
-                ElseIf CurrentLicense = "Cancel" Then
-                    End
-                    Exit Do
-                Else
-                    CurrentLicense = ""
-                End If
-            End If
-        Loop
-
-        ' Only Lic1, Lic2 and Lic4 may change log retention or delete the log. Lic3, the default
-        ' for every non-admin user row, may not.
-        If CurrentLicense = "Lic1" Or CurrentLicense = "Lic2" Or CurrentLicense = "Lic4" Then
-            'Geen actie
-            Config.CheckDays1.Enabled = True
-            Config.CheckDays8.Enabled = True
-            Config.CheckDays30.Enabled = True
-            Config.CheckDaysNolimit.Enabled = True
-            Config.DeleteLog.Enabled = True
-        Else
-            'Check days niet toegankelijk
-            Config.CheckDays1.Enabled = False
-            Config.CheckDays8.Enabled = False
-            Config.CheckDays30.Enabled = False
-            Config.CheckDaysNolimit.Enabled = False
-            Config.DeleteLog.Enabled = False
-        End If
+        ' A server reset in the login goes back to the registration at PCAanmelden.
+        If UserLogin() Then GoTo PCAanmelden
 
         OffButton.Image = My.Resources.Offbutton_On
 
@@ -715,5 +671,64 @@ PCAanmelden:
         Config.ToolTipText.SetToolTip(Config.MouseDownDelay, Config.MouseDownDelay.Value * 10 & " Msec.")
 
     End Sub
+
+    ''' <summary>
+    ''' Shows Login until a user signs on, as at start and after a log-off. True when a server
+    ''' reset asks for a new registration.
+    ''' </summary>
+    Function UserLogin() As Boolean
+        ' The loop repeats until the login gives a license starting with "Lic" or gives "Cancel".
+        ' A server reset goes back to the NoServerIP dialog. Any tag other than "Demo" or "Fault"
+        ' restarts registration at PCAanmelden. "Demo" or "Fault" shows the login again.
+        Do
+            Login.ShowDialog()
+
+            If ResetServer = True Then
+
+                ResetServer = False
+
+                NoServerIP.ShowDialog()
+
+                If NoServerIP.Tag <> "Demo" And NoServerIP.Tag <> "Fault" Then
+                    Config.DataServerAbort_Click(Nothing, Nothing)
+                    WaitDoevents(500)
+                    Return True
+                End If
+            Else
+                ' Any license beginning with "Lic" opens the console. Anything else, apart from
+                ' "Cancel", is cleared and the login is shown again.
+                If Microsoft.VisualBasic.Left(CurrentLicense, 3) = "Lic" Then
+                    Me.Enabled = True 'Toegang tot de CnsoleScherm
+                    Config.AddLog("Gebruiker [" & CurrentUser & "] aangemeld", "N.V.T.")
+                    Config.SendUserLogin(CurrentUser, True)
+                    Exit Do
+                ElseIf CurrentLicense = "Cancel" Then
+                    End
+                    Exit Do
+                Else
+                    CurrentLicense = ""
+                End If
+            End If
+        Loop
+
+        ' Only Lic1, Lic2 and Lic4 may change log retention or delete the log. Lic3, the default
+        ' for every non-admin user row, may not.
+        If CurrentLicense = "Lic1" Or CurrentLicense = "Lic2" Or CurrentLicense = "Lic4" Then
+            'Geen actie
+            Config.CheckDays1.Enabled = True
+            Config.CheckDays8.Enabled = True
+            Config.CheckDays30.Enabled = True
+            Config.CheckDaysNolimit.Enabled = True
+            Config.DeleteLog.Enabled = True
+        Else
+            'Check days niet toegankelijk
+            Config.CheckDays1.Enabled = False
+            Config.CheckDays8.Enabled = False
+            Config.CheckDays30.Enabled = False
+            Config.CheckDaysNolimit.Enabled = False
+            Config.DeleteLog.Enabled = False
+        End If
+        Return False
+    End Function
 
 End Class

@@ -258,9 +258,10 @@ Public Class PopUpConsole
                 temp = "00-00-00" + Mid(temp, 9)
                 Me.AlarmGrid.Item(0, Me.AlarmGrid.CurrentRow.Index).Value = temp
                 Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, Me.AlarmGrid.CurrentCellAddress.Y))
-                Config.SendInputAlarm(Me.AlarmGrid.CurrentRow.Index)
                 Dim string1() As String = Split(Me.AlarmGrid.Item(0, Me.AlarmGrid.CurrentRow.Index).Value, vbNewLine)
                 Config.AddLog("Alarm verwijderd", string1(1))
+                ' Logged first: SendInputAlarm takes the removed row out of the grid.
+                Config.SendInputAlarm(Me.AlarmGrid.CurrentRow.Index)
 
                 Dim nonfriendly As Boolean = False
                 For i = 0 To Me.AlarmGrid.RowCount - 1

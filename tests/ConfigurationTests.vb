@@ -31,6 +31,30 @@ Public Class ConfigurationTests
     End Sub
 
     <Fact>
+    Sub NoServerIPRefusesBadAddressOrPortAndSavesAGoodOne()
+        Ui.Run(Sub()
+                   Dim Dir = Ui.NewDataDir()
+                   DemoMode = False
+                   Dim D = BradeRio.My.MyProject.Forms.NoServerIP
+                   D.Show()
+                   D.Tag = "Fault"
+                   D.IPTxt.Text = "999.1.1.1"
+                   D.PortTxt.Text = "5000"
+                   D.ClientPort.Text = "5100"
+                   D.OKButton.PerformClick()
+                   D.IPTxt.Text = "127.0.0.1"
+                   D.PortTxt.Text = "0"
+                   D.OKButton.PerformClick()
+                   Assert.Equal("Fault", D.Tag)
+                   D.PortTxt.Text = "5000"
+                   D.OKButton.PerformClick()
+                   Assert.Equal("", D.Tag)
+                   Assert.Equal({"127.0.0.1", "5000", "5100"}, {Cfg().MainServerIP.Text, Cfg().MainServerPort.Text, Cfg().DataServerPort.Text})
+                   Assert.True(File.Exists(Dir & "CL_Config.dat"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub LocationTypedIntoTheGridSurvivesSaveAndOpen()
         Ui.Run(Sub()
                    Dim C = Cfg()

@@ -5,10 +5,6 @@ Imports BradeRio
 ''' </summary>
 Public Class ConfigurationTests
 
-    Private Shared Function Cfg() As Config
-        Return BradeRio.My.MyProject.Forms.Config
-    End Function
-
     ''' <summary>Signs on through the Login form's OK button.</summary>
     Private Shared Sub SignOn(ByVal Name As String, ByVal Password As String)
         CurrentLicense = ""

@@ -91,18 +91,6 @@ Public Class ConversationTests
         End Sub
     End Class
 
-    Friend Shared ReadOnly Property Cfg As Config
-        Get
-            Return BradeRio.My.MyProject.Forms.Config
-        End Get
-    End Property
-
-    Friend Shared ReadOnly Property Con As BradeRio.Console
-        Get
-            Return BradeRio.My.MyProject.Forms.Console
-        End Get
-    End Property
-
     ''' <summary>Raises a control's protected event method, as a click of the user does.</summary>
     Friend Shared Sub Raise(target As Control, method As String, e As EventArgs)
         GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {e})

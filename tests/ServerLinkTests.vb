@@ -9,12 +9,6 @@ Imports BradeRio
 ''' </summary>
 Public Class ServerLinkTests
 
-    Private Shared ReadOnly Property Cfg As Config
-        Get
-            Return ConversationTests.Cfg
-        End Get
-    End Property
-
     ''' <summary>The frame as client_ReadAsyncCompleted queues it, then one RecieveTimer tick.</summary>
     Private Shared Sub Receive(ByVal frame As String)
         StringQueue.Clear()
@@ -73,7 +67,7 @@ Public Class ServerLinkTests
                    Cfg.DataServerPort.Text = CType(free.LocalEndpoint, IPEndPoint).Port.ToString()
                    free.Stop()
                    ' The data server hands its connections over on the console's thread.
-                   Dim handle = ConversationTests.Con.Handle
+                   Dim handle = Con.Handle
                    Cfg.RecieveTimer.Enabled = False
                    StringQueue.Clear()
                    LocatieStatus(0, 2) = False
@@ -92,7 +86,7 @@ Public Class ServerLinkTests
                        Cfg.DataServerAbort_Click(Nothing, Nothing)
                        Cfg.RecieveTimer.Enabled = True
                    End Try
-                   Assert.Null(ConversationTests.Con.Server1.Socket)
+                   Assert.Null(Con.Server1.Socket)
                End Sub)
     End Sub
 
@@ -104,7 +98,7 @@ Public Class ServerLinkTests
                    Receive(ServerFrame(253, "5000~3~3"))
                    Assert.Equal(1, WachtrijPointer)
                    Assert.Equal({"127.0.0.1", "5000", "5003", "Noord", "Poort", "Hek", "3"}, Enumerable.Range(0, 7).Select(Function(k) CStr(WachtrijBuffer(0, k))).ToArray())
-                   Assert.True(ConversationTests.Con.CallToneTimer.Enabled)
+                   Assert.True(Con.CallToneTimer.Enabled)
                End Sub)
     End Sub
 
@@ -140,9 +134,8 @@ Public Class ServerLinkTests
                    EmptyQueue()
                    Receive(ServerFrame(253, "5000~3~1"))
                    Receive(ServerFrame(253, "5000~3~0"))
-                   Dim con = ConversationTests.Con
-                   con.TestConnections.RunWorkerAsync()
-                   Do While con.TestConnections.IsBusy
+                   Con.TestConnections.RunWorkerAsync()
+                   Do While Con.TestConnections.IsBusy
                        Application.DoEvents()
                    Loop
                    Assert.Contains("INTERCOM NIET AANGEMELD" & vbNewLine & "Noord" & vbNewLine & "Poort" & vbNewLine & "Hek", PostErrorTabel)

@@ -35,6 +35,19 @@ Module Ui
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
+    ''' <summary>The program's default Config and Console forms.</summary>
+    ReadOnly Property Cfg As BradeRio.Config
+        Get
+            Return BradeRio.My.MyProject.Forms.Config
+        End Get
+    End Property
+
+    ReadOnly Property Con As BradeRio.Console
+        Get
+            Return BradeRio.My.MyProject.Forms.Console
+        End Get
+    End Property
+
     ''' <summary>A fresh, empty data folder for the program's files.</summary>
     Function NewDataDir() As String
         Dim dir = Path.Combine(Path.GetTempPath(), "braderio-" & Guid.NewGuid().ToString("N")) & Path.DirectorySeparatorChar

@@ -275,4 +275,26 @@ Public Class ConversationTests
                End Sub)
     End Sub
 
+    <Fact>
+    Sub AnsweringQueuedCallFromCallerListConnectsItsInterface()
+        Ui.Run(Sub()
+                   Using dev As New Device
+                       OneLocation(dev.Port)
+                       ConnFlag = False
+                       WachtrijPointer = 0
+                       ServerLinkTests.Receive(ServerLinkTests.ServerFrame(253, dev.Port & "~3~3"))
+                       Con.CallerButton_Click(Con.CallerButton, Nothing)
+                       Assert.Equal("CallList", Choosemode)
+
+                       Con.IconButton4_Click(Con.IconButton4, Nothing)
+                       Dim f = dev.Frames(1).Single()
+                       Assert.Equal(New Byte() {3, 1}, {f(11), f(12)})
+                       Assert.True(ConnFlag)
+                       Con.BlokkeerButton1Timer.Enabled = False
+                       Con.IconButton1_Click(Nothing, Nothing)
+                       WachtrijPointer = 0
+                   End Using
+               End Sub)
+    End Sub
+
 End Class

@@ -1,5 +1,6 @@
 Imports System.Net
 Imports System.Net.Sockets
+Imports System.Reflection
 Imports BradeRio
 
 ''' <summary>
@@ -10,14 +11,14 @@ Imports BradeRio
 Public Class ServerLinkTests
 
     ''' <summary>The frame as client_ReadAsyncCompleted queues it, then one RecieveTimer tick.</summary>
-    Private Shared Sub Receive(ByVal frame As String)
+    Friend Shared Sub Receive(ByVal frame As String)
         StringQueue.Clear()
         StringQueue.Enqueue("127.0.0.1" & Chr(255) & Chr(255) & Chr(255) & frame)
         Cfg.RecieveTimer_Tick(Nothing, Nothing)
     End Sub
 
     ''' <summary>A server frame from the device 127.0.0.1: Chr(255), the command, the IPv4, the text.</summary>
-    Private Shared Function ServerFrame(ByVal command As Integer, ByVal text As String) As String
+    Friend Shared Function ServerFrame(ByVal command As Integer, ByVal text As String) As String
         Return Chr(255) & Chr(command) & Chr(127) & Chr(0) & Chr(0) & Chr(1) & text
     End Function
 
@@ -152,6 +153,52 @@ Public Class ServerLinkTests
                    Assert.Equal(1, WachtrijPointer)
                    Assert.Equal({"127.0.0.1", "5100", "ClientCall", "PC", "Balie"}, Enumerable.Range(0, 5).Select(Function(k) CStr(WachtrijBuffer(0, k))).ToArray())
                    Assert.Equal(DiscardCall, WachtrijBuffer(0, 11))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub UnansweredClientCallLeavesQueueAfterDiscardCallTicks()
+        Ui.Run(Sub()
+                   EmptyQueue()
+                   Dim keep = DiscardCall
+                   DiscardCall = 2
+                   Dim frame As Byte() = {&HCD, 251, 127, 0, 0, 1, 236, 19, 138, 19, 251, 0, 7, 0, 0, 0, 0, 0, 0, 0}
+                   Receive(Text.Encoding.Default.GetString(frame) & "Balie")
+                   DiscardCall = keep
+                   Dim tick = GetType(BradeRio.Console).GetMethod("SecondTimer_Tick", BindingFlags.Instance Or BindingFlags.NonPublic)
+                   tick.Invoke(Con, {Nothing, Nothing})
+                   Assert.Equal(1, WachtrijPointer)
+                   tick.Invoke(Con, {Nothing, Nothing})
+                   Assert.Equal(0, WachtrijPointer)
+                   Assert.Null(WachtrijBuffer(0, 0))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub ClientCallSendsDirectCallAndQueuedCallToTheOtherPC()
+        Ui.Run(Sub()
+                   Using pc As New ConversationTests.Device
+                       EmptyQueue()
+                       Cfg.DataServerPort.Text = "5100"
+                       Cfg.PCLinkCombo.Items.Add("Balie")
+                       Cfg.PCLinkCombo.SelectedItem = "Balie"
+                       ConnFlag = False
+
+                       Cfg.SendClientCall("127.0.0.1", pc.Port, 5003, False, False)
+                       Dim f = pc.Messages(1).Single()
+                       ' Data port 5100 = &H13EC, low byte first; key 1 is a direct call.
+                       Assert.Equal(New Byte() {&HCD, 251, 236, 19, 1}, {f(0), f(1), f(6), f(7), f(12)})
+                       Assert.Equal("Balie", Text.Encoding.Default.GetString(f, 20, f.Length - 20))
+                       Assert.True(ClientvsClientConnected)
+                       Assert.True(ConnFlag)
+                       ClientvsClientConnected = False
+                       ConnFlag = False
+                       Choosemode = "Standard"
+
+                       Cfg.SendClientCall("127.0.0.1", pc.Port, 5003, True, False)
+                       Assert.Equal(7, pc.Messages(2)(1)(12))
+                       Assert.False(ClientvsClientConnected)
+                   End Using
                End Sub)
     End Sub
 

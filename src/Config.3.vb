@@ -172,21 +172,12 @@ Partial Class Config
                     Console.CallToneTimer.Enabled = True
                     If Choosemode = "CallList" Then Console.CallerButton_Click(sender, Nothing)
 
-                Case 244 'RemoveCallerInList: tcpport~post, removed as SecondTimer_Tick removes a call
+                Case 244 'RemoveCallerInList: tcpport~post
                     For Rij = 0 To WachtrijPointer - 1
                         If WachtrijBuffer(Rij, 0) = DeviceIP And WachtrijBuffer(Rij, 1) = Veld(0) And WachtrijBuffer(Rij, 6) = Veld(1) Then Exit For
                     Next
                     If Rij = WachtrijPointer Then Exit Sub
-                    For L As Integer = Rij To 249
-                        If WachtrijBuffer(L, 0) = "" Or WachtrijBuffer(L, 0) = Nothing Then Exit For
-                        For K As Integer = 0 To 15
-                            WachtrijBuffer(L, K) = WachtrijBuffer(L + 1, K)
-                        Next K
-                    Next L
-                    For K As Integer = 0 To 15
-                        WachtrijBuffer(250, K) = Nothing
-                    Next K
-                    WachtrijPointer -= 1
+                    Console.RemoveCall(Rij)
                     If WachtrijPointer = 0 Then
                         Console.CallerButton.Image = My.Resources.Call_List_Led_Off
                         If Choosemode = "CallList" Then Console.IconButton1.Tag = "Home" : Console.IconButton1_Click(sender, Nothing)

@@ -80,27 +80,7 @@ Partial Class Console
 
                         If WachtrijBuffer(J, 11) = 0 Then
 
-                            ' Removing row J shifts every later row up by one, stopping at the
-                            ' first empty row. L runs up to PCInfo (249) and reads row L + 1, so
-                            ' the buffer needs at least 251 rows of 16 columns.
-                            For L = J To PCInfo
-
-                                If WachtrijBuffer(L, 0) = "" Or WachtrijBuffer(L, 0) = Nothing Then
-                                    Exit For
-                                End If
-
-                                For K = 0 To 15
-                                    WachtrijBuffer(L, K) = WachtrijBuffer(L + 1, K)
-                                Next K
-                            Next L
-
-                            ' After the shift, row RegelIndex (250) would still hold a copy of row
-                            ' 249, so it is blanked to keep the end of the queue empty.
-                            For K = 0 To 15
-                                WachtrijBuffer(RegelIndex, K) = Nothing
-                            Next K
-
-                            WachtrijPointer -= 1
+                            RemoveCall(J)
 
                             If WachtrijPointer = 0 Then
                                 CallerButton.Image = My.Resources.Call_List_Led_Off
@@ -137,6 +117,33 @@ Partial Class Console
             Next J
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Takes row J out of the call queue. Also used when the server says a call was answered.
+    ''' </summary>
+    Public Sub RemoveCall(ByVal J As Integer)
+        ' Removing row J shifts every later row up by one, stopping at the
+        ' first empty row. L runs up to PCInfo (249) and reads row L + 1, so
+        ' the buffer needs at least 251 rows of 16 columns.
+        For L = J To PCInfo
+
+            If WachtrijBuffer(L, 0) = "" Or WachtrijBuffer(L, 0) = Nothing Then
+                Exit For
+            End If
+
+            For K = 0 To 15
+                WachtrijBuffer(L, K) = WachtrijBuffer(L + 1, K)
+            Next K
+        Next L
+
+        ' After the shift, row RegelIndex (250) would still hold a copy of row
+        ' 249, so it is blanked to keep the end of the queue empty.
+        For K = 0 To 15
+            WachtrijBuffer(RegelIndex, K) = Nothing
+        Next K
+
+        WachtrijPointer -= 1
     End Sub
 
     Private Sub WachtrijTimer_Tick(sender As Object, e As EventArgs) Handles WachtrijTimer.Tick

@@ -395,7 +395,8 @@ Partial Public Class Config
 
     Private Sub UserGroups_Click(ByVal sender As Object, ByVal e As EventArgs) Handles UserGroups.Click
         If UserGroups.Tag = "Locked" Then Exit Sub
-        UserPolicies.ShowDialog()
+        UserPolicies.Show()
+        UserPolicies.BringToFront()
     End Sub
 
     Private Sub Licenses_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InfoStripButton.Click, LicenseStripButton.Click

@@ -65,6 +65,8 @@ Partial Class Console
 
         End Try
 
+        ' Mono ignores Close() on a disabled form.
+        Me.Enabled = True
         Me.Close()
 
     End Sub

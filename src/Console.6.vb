@@ -559,42 +559,7 @@ PCAanmelden:
             Catch
             End Try
 
-            Try
-                Dim Parts As Array
-                Parts = Split(Config.MyIPCombo.Text, ".") 'fill array and interpret the IP seperated by dots
-
-                Dim Message(19) As Byte
-
-                Message(0) = &HCD   '205
-                Message(1) = AanmeldenPC
-                Message(2) = CByte(Parts(0))
-                Message(3) = CByte(Parts(1))
-                Message(4) = CByte(Parts(2))
-                Message(5) = CByte(Parts(3))
-                Message(6) = 0
-                Message(7) = 0
-                Message(8) = 0
-                Message(9) = 0
-                Message(10) = DataLine
-                Message(11) = 0
-                Message(Post7) = 0
-                Message(13) = 0
-                Message(14) = 0
-                Message(15) = 0
-                Message(16) = 0
-                Message(17) = 0
-                Message(InterfaceWebPort) = 0
-                Message(19) = 0
-
-                Dim Bytes(19) As Byte
-                ' This makes Bytes refer to the same array as Message. The 20-byte array from the
-                ' Dim is dropped.
-                Bytes = Message
-
-                'Verstuur deze IP aan de aangegeven Server
-                Config.SendArray(Config.MainServerIP.Text, Convert.ToInt32(Config.MainServerPort.Text), Bytes)
-            Catch ex As Exception
-            End Try
+            SendPCSignOn()
 
             ' The deadline moves forward while BusyScreen is visible, so the wait ends only 2 s
             ' after it is hidden. DoEvents keeps the UI and incoming traffic running during the
@@ -670,6 +635,48 @@ PCAanmelden:
         'Set tooltipstext to match sound in sec.
         Config.ToolTipText.SetToolTip(Config.MouseDownDelay, Config.MouseDownDelay.Value * 10 & " Msec.")
 
+    End Sub
+
+    ''' <summary>
+    ''' Signs this PC on at the main server, at start and after a server reset.
+    ''' </summary>
+    Sub SendPCSignOn()
+        Try
+            Dim Parts As Array
+            Parts = Split(Config.MyIPCombo.Text, ".") 'fill array and interpret the IP seperated by dots
+
+            Dim Message(19) As Byte
+
+            Message(0) = &HCD   '205
+            Message(1) = AanmeldenPC
+            Message(2) = CByte(Parts(0))
+            Message(3) = CByte(Parts(1))
+            Message(4) = CByte(Parts(2))
+            Message(5) = CByte(Parts(3))
+            Message(6) = 0
+            Message(7) = 0
+            Message(8) = 0
+            Message(9) = 0
+            Message(10) = DataLine
+            Message(11) = 0
+            Message(Post7) = 0
+            Message(13) = 0
+            Message(14) = 0
+            Message(15) = 0
+            Message(16) = 0
+            Message(17) = 0
+            Message(InterfaceWebPort) = 0
+            Message(19) = 0
+
+            Dim Bytes(19) As Byte
+            ' This makes Bytes refer to the same array as Message. The 20-byte array from the
+            ' Dim is dropped.
+            Bytes = Message
+
+            'Verstuur deze IP aan de aangegeven Server
+            Config.SendArray(Config.MainServerIP.Text, Convert.ToInt32(Config.MainServerPort.Text), Bytes)
+        Catch ex As Exception
+        End Try
     End Sub
 
     ''' <summary>

@@ -64,9 +64,10 @@ Partial Class Console
         Me.Enabled = False
         CurrentLicense = ""
         ' A server reset from Login stopped the data server; it is started again on the new
-        ' settings before Login returns.
+        ' settings and the PC signed on there before Login returns.
         Do While UserLogin()
             Config.DataServerStart_Click(Nothing, Nothing)
+            SendPCSignOn()
         Loop
     End Sub
 

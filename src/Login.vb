@@ -62,6 +62,7 @@ Volgende:
 
             If (UCase(Username.Text) = "DEMO") And (UCase(Password.Text) = "DEMO") Then
                 CurrentUser = "DEMO"
+                CurrentUserFullName = CurrentUser
                 CurrentLicense = "Lic1"
 
                 Config.MenuStripLogout.Enabled = True
@@ -135,6 +136,7 @@ Volgende:
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Me.Tag = ""
         CurrentLicense = "Cancel"
+        Console.Enabled = True
         Console.Close()
     End Sub
 

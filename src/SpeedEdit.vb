@@ -57,7 +57,7 @@ Public Class SpeedEdit
             e.SuppressKeyPress = True
         Else
             If e.KeyCode = Keys.Escape Then
-                Variabelen.SpeedButText(LargeConsole.SPButPointer) = SPButText.Text
+                Variabelen.SpeedButText(Pointer) = SPButText.Text
                 LargeConsole.DispPageInt(False)
                 Application.DoEvents()
             End If
@@ -117,8 +117,8 @@ Public Class SpeedEdit
         If LocatieCombo.Text = "Geen" Then
             IntercomCombo.Items.Clear()
             IntercomCombo.Items.Add("Geen")
-            Variabelen.SPintercom(LargeConsole.SPButPointer, 0) = -1
-            Variabelen.SPintercom(LargeConsole.SPButPointer, 1) = -1
+            Variabelen.SPintercom(Pointer, 0) = -1
+            Variabelen.SPintercom(Pointer, 1) = -1
         Else
             LP = Split(LocatieCombo.Text, " > ")
             LocFound = LargeConsole.FindLocOnName(LP(0), LP(1))

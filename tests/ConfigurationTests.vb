@@ -155,14 +155,31 @@ Public Class ConfigurationTests
     End Sub
 
     <Fact>
+    Sub UserGroupsOpensThePoliciesWithoutHoldingTheOtherWindows()
+        Ui.Run(Sub()
+                   Dim P = BradeRio.My.MyProject.Forms.UserPolicies
+                   Cfg().UserGrid.RowCount = MaxUsers
+                   Cfg().UserGroups.Tag = ""
+                   ' Only a modal dialog is still open here; it is closed so the click returns.
+                   NavigationTests.WhenShown(Function(f) f Is P, Sub(f) f.Close())
+                   ConversationTests.Raise(Cfg().UserGroups, "OnClick", EventArgs.Empty)
+                   Assert.True(P.Visible)
+                   P.Close()
+                   Assert.False(P.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub DemoSignOnWritesNothing()
         Ui.Run(Sub()
                    Dim Dir = Ui.NewDataDir()
                    DemoMode = False
                    Cfg().UserGrid.RowCount = MaxUsers
+                   CurrentUserFullName = "Jan de Vries"
                    Try
                        SignOn("DEMO", "DEMO")
                        Assert.True(DemoMode)
+                       Assert.Equal("DEMO", CurrentUserFullName)
                        Assert.Empty(Directory.GetFiles(Dir))
                    Finally
                        DemoMode = False

@@ -7,7 +7,7 @@ Imports BradeRio.Tests.ConversationTests
 Public Class NavigationTests
 
     ''' <summary>Runs act on the first visible form that match accepts, once it shows (a modal dialog).</summary>
-    Private Shared Sub WhenShown(match As Func(Of Form, Boolean), act As Action(Of Form))
+    Friend Shared Sub WhenShown(match As Func(Of Form, Boolean), act As Action(Of Form))
         Dim until = Now.AddSeconds(10)
         Dim poll As New Timer With {.Interval = 100}
         AddHandler poll.Tick, Sub()
@@ -64,6 +64,76 @@ Public Class NavigationTests
     End Sub
 
     <Fact>
+    Sub ServerResetAfterLogOffSignsThePCOnAtTheNewServer()
+        Ui.Run(Sub()
+                   Using oldServer As New Device, newServer As New Device
+                       OneLocation(1, oldServer.Port)
+                       Dim free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+                       free.Start()
+                       Dim dataPort = CType(free.LocalEndpoint, Net.IPEndPoint).Port
+                       free.Stop()
+                       Cfg.UserGrid.RowCount = 1
+                       Cfg.UserGrid("UserActive", 0).Value = True
+                       Cfg.UserGrid("UserName", 0).Value = "Admin"
+                       Cfg.UserGrid("Password", 0).Value = "123456"
+                       Cfg.UserGrid("Lic1", 0).Value = True
+                       CurrentUser = "Admin"
+                       Con.IconButton2.Tag = "Logoff"
+                       ' The long press on the logo: Timer1_Tick asks for the reset and closes the Login.
+                       WhenShown(Function(f) TypeOf f Is Login,
+                                 Sub(f)
+                                     WhenShown(Function(g) TypeOf g Is NoServerIP,
+                                               Sub(g)
+                                                   WhenShown(Function(h) TypeOf h Is Login,
+                                                             Sub(h)
+                                                                 CType(h, Login).Username.Text = "Admin"
+                                                                 CType(h, Login).Password.Text = "123456"
+                                                                 CType(h, Login).OK.PerformClick()
+                                                             End Sub)
+                                                   Dim d = CType(g, NoServerIP)
+                                                   d.IPTxt.Text = "127.0.0.1"
+                                                   d.PortTxt.Text = newServer.Port.ToString()
+                                                   d.ClientPort.Text = dataPort.ToString()
+                                                   d.OKButton.PerformClick()
+                                               End Sub)
+                                     ResetServer = True
+                                     f.Close()
+                                 End Sub)
+
+                       Raise(Con.IconButton2, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+
+                       Assert.Equal(New Byte() {242, 0}, {oldServer.Messages(1)(0)(1), oldServer.Messages(1)(0)(12)})
+                       Dim frames = newServer.Messages(2)
+                       Assert.Equal(New Byte() {255, 242, 1}, {frames(0)(1), frames(1)(1), frames(1)(12)})
+                       Cfg.DataServerAbort_Click(Nothing, Nothing)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub OffButtonAndLoginAfsluitenAskBeforeClosing()
+        Ui.Run(Sub()
+                   Dim handle = Con.Handle
+                   Dim asked = 0
+                   Dim clicks As Action() = {Sub() Raise(BradeRio.My.MyProject.Forms.Login.Button1, "OnClick", EventArgs.Empty),
+                                             Sub() Raise(Con.OffButton, "OnClick", EventArgs.Empty)}
+                   For i = 0 To 1
+                       Con.Enabled = False 'Behind the Login
+                       WhenShown(Function(f) f.Text = "Mededeling",
+                                 Sub(f)
+                                     asked += 1
+                                     f.DialogResult = DialogResult.No
+                                 End Sub)
+                       clicks(i)()
+                       Assert.Equal(i + 1, asked)
+                       Assert.True(Con.Enabled)
+                   Next
+                   Assert.True(Cfg.RecieveTimer.Enabled)
+                   CurrentLicense = ""
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub ArrowsMoveTheSelectionAndStopAtTheEnds()
         Ui.Run(Sub()
                    Choosemode = "Errorlist"
@@ -111,6 +181,32 @@ Public Class NavigationTests
                    Large.LoadSpButtons()
                    Assert.Equal({"2", "C", "B"}, {SpeedButText(0), SpeedButText(1), SpeedButText(2)})
                    Assert.Equal({0, 3}, {SPintercom(2, 0), SPintercom(2, 1)})
+               End Sub)
+    End Sub
+
+    <Fact>
+    Sub NewSpeedButtonEditLeavesTheSelectedButtonAlone()
+        Ui.Run(Sub()
+                   OneLocation(1)
+                   SPClientChoice = False
+                   SpeedButText(0) = "1"
+                   SpeedButText(1) = "Hek"
+                   SPintercom(1, 0) = 0
+                   SPintercom(1, 1) = 3
+                   Large.SPButPointer = 1
+                   WhenShown(Function(f) TypeOf f Is SpeedEdit,
+                             Sub(f)
+                                 Dim edit = CType(f, SpeedEdit)
+                                 edit.SPButText.Text = "Nieuw"
+                                 Raise(edit.SPButText, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+                                 edit.LocatieCombo.SelectedIndex = 1 'Noord > Poort
+                                 edit.LocatieCombo.SelectedIndex = 0 'Geen
+                                 edit.OKButton.PerformClick()
+                             End Sub)
+                   Raise(Large.NewSPButton, "OnClick", EventArgs.Empty)
+
+                   Assert.Equal({"Hek", "Nieuw"}, {SpeedButText(1), SpeedButText(2)})
+                   Assert.Equal({0, 3, -1, -1}, {SPintercom(1, 0), SPintercom(1, 1), SPintercom(2, 0), SPintercom(2, 1)})
                End Sub)
     End Sub
 

@@ -249,7 +249,7 @@ Partial Class Console
             a = Split(PostErrorTabel, vbTab)
             ' The top visible row is kept so the scroll position can be restored below. If that
             ' row is gone, the last row is selected.
-            i = DisplayGrid.FirstDisplayedCell.RowIndex
+            If DisplayGrid.FirstDisplayedCell IsNot Nothing Then i = DisplayGrid.FirstDisplayedCell.RowIndex
             If a.Length() < 2 Then
                 Return
             Else

@@ -127,6 +127,15 @@ Partial Class Console
     End Sub
 
     ''' <summary>
+    ''' Mono does not grow a row by AutoSizeRowsMode when code sets its value, and it draws a
+    ''' text's lines only when the row is 5 px higher than it measures them.
+    ''' </summary>
+    Private Sub DisplayGrid_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DisplayGrid.CellValueChanged
+        DisplayGrid.AutoResizeRow(e.RowIndex)
+        DisplayGrid.Rows(e.RowIndex).Height += 5
+    End Sub
+
+    ''' <summary>
     ''' While the arrow is held, KeyRepeatTimer_Tick steps the selection (2 down, 3 up), first
     ''' after 300 ms.
     ''' </summary>

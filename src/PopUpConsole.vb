@@ -149,7 +149,7 @@ Public Class PopUpConsole
         ' Adding rows may not move the current row, so the lights are recomputed here. With no
         ' current cell the row index is -1 and Item throws, the catch skips the images, and
         ' AlarmBlink repaints from the flags.
-        Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, Me.AlarmGrid.CurrentCellAddress.Y))
+        Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, If(Me.AlarmGrid.CurrentCell Is Nothing, -1, Me.AlarmGrid.CurrentCell.RowIndex)))
         Me.AlarmBlink()
         For i = 0 To Me.AlarmGrid.RowCount - 1
             If Me.AlarmGrid.Item(2, i).Value = False Then
@@ -165,6 +165,12 @@ Public Class PopUpConsole
         Next
 
     End Sub
+    Private Sub AlarmGrid_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles AlarmGrid.CellValueChanged
+        ' Mono does not grow a row by AutoSizeRowsMode when code sets its value, and it draws a
+        ' text's lines only when the row is 5 px higher than it measures them.
+        Me.AlarmGrid.AutoResizeRow(e.RowIndex)
+        Me.AlarmGrid.Rows(e.RowIndex).Height += 5
+    End Sub
     Private Sub AlarmGrid_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles AlarmGrid.RowsRemoved
 
         If Me.AlarmGrid.RowCount = 0 Then
@@ -176,7 +182,7 @@ Public Class PopUpConsole
             AlarmLed = True
         End If
 
-        Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, Me.AlarmGrid.CurrentCellAddress.Y))
+        Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, If(Me.AlarmGrid.CurrentCell Is Nothing, -1, Me.AlarmGrid.CurrentCell.RowIndex)))
         Me.AlarmBlink()
         Dim nonfriendly As Boolean = False
         ' The tone continues only while at least one row is still unacknowledged.
@@ -221,7 +227,7 @@ Public Class PopUpConsole
             ' lights Check.
             Me.AlarmGrid.Item(2, Me.AlarmGrid.CurrentRow.Index).Value = True
             Me.AlarmGrid.Item("IconColumn", Me.AlarmGrid.CurrentRow.Index).Value = My.Resources.checkmark
-            Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, Me.AlarmGrid.CurrentCellAddress.Y))
+            Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, Me.AlarmGrid.CurrentCell.RowIndex))
             Config.SendInputAlarm(Me.AlarmGrid.CurrentRow.Index)
             ' The cell text must have at least two lines, because the second one is what gets
             ' logged.
@@ -257,7 +263,7 @@ Public Class PopUpConsole
                 ' replaced. For example, "12-34-56 X" becomes "00-00-00 X".
                 temp = "00-00-00" + Mid(temp, 9)
                 Me.AlarmGrid.Item(0, Me.AlarmGrid.CurrentRow.Index).Value = temp
-                Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, Me.AlarmGrid.CurrentCellAddress.Y))
+                Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, Me.AlarmGrid.CurrentCell.RowIndex))
                 Dim string1() As String = Split(Me.AlarmGrid.Item(0, Me.AlarmGrid.CurrentRow.Index).Value, vbNewLine)
                 Config.AddLog("Alarm verwijderd", string1(1))
                 ' Logged first: SendInputAlarm takes the removed row out of the grid.

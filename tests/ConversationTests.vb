@@ -276,6 +276,31 @@ Public Class ConversationTests
     End Sub
 
     <Fact>
+    Sub RemovingTheFirstOfThreeAlarmsLightsTheButtonsOfTheNewCurrentRow()
+        Ui.Run(Sub()
+                   Using server As New Device
+                       OneLocation(1, server.Port)
+                       Dim popUp = BradeRio.My.MyProject.Forms.PopUpConsole
+                       popUp.Show()
+                       popUp.AlarmGrid.Rows.Clear()
+                       For i = 1 To 3
+                           popUp.AlarmGrid.Rows.Add("12-00-00" & vbNewLine & "Ingang " & i, False, False, Nothing)
+                       Next
+                       popUp.AlarmGrid.CurrentCell = popUp.AlarmGrid(0, 0)
+                       Raise(popUp.PauseButton, "OnClick", EventArgs.Empty)
+                       Raise(popUp.CheckButton, "OnClick", EventArgs.Empty)
+
+                       Assert.Equal(2, popUp.AlarmGrid.RowCount)
+                       Assert.Equal({False, True, True}, {popUp.UpLed, popUp.DownLed, popUp.PauseLed})
+                       Raise(popUp.UpButton, "OnClick", EventArgs.Empty)
+                       Raise(popUp.DownButton, "OnClick", EventArgs.Empty)
+                       Assert.Equal(1, popUp.AlarmGrid.CurrentCell.RowIndex)
+                       popUp.AlarmGrid.Rows.Clear()
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub AnsweringQueuedCallFromCallerListConnectsItsInterface()
         Ui.Run(Sub()
                    Using dev As New Device

@@ -126,6 +126,7 @@ Public Class ServerLinkTests
                    Assert.EndsWith(vbNewLine & "Deur geforceerd", CStr(grid(0, rows).Value))
                    Assert.False(CBool(grid(2, rows).Value))
                    Assert.True(AlarmLed)
+                   Assert.True(grid.Rows(rows).Height >= 2 * grid.DefaultCellStyle.Font.Height)
                End Sub)
     End Sub
 
@@ -140,6 +141,11 @@ Public Class ServerLinkTests
                        Application.DoEvents()
                    Loop
                    Assert.Contains("INTERCOM NIET AANGEMELD" & vbNewLine & "Noord" & vbNewLine & "Poort" & vbNewLine & "Hek", PostErrorTabel)
+                   Con.WarningButton_Click(Nothing, Nothing)
+                   Assert.Equal("Errorlist", Choosemode)
+                   Assert.StartsWith("INTERCOM NIET AANGEMELD", CStr(Con.DisplayGrid(0, 0).Value))
+                   Assert.True(Con.DisplayGrid.Rows(0).Height >= 5 * Con.DisplayGrid.DefaultCellStyle.Font.Height)
+                   Choosemode = "Standard"
                End Sub)
     End Sub
 

@@ -494,6 +494,9 @@ Partial Class Console
 
             BusyScreen.Close()
 
+            ' The close may run inside a DoEvents (the bottom buttons' press animation), and under
+            ' Mono that DoEvents takes the quit message the closed main form posts.
+            End
         End If
 
 

@@ -30,18 +30,23 @@ Public Class NavigationTests
         Raise(button, "OnMouseUp", New MouseEventArgs(which, 1, 0, 0, 0))
     End Sub
 
+    ''' <summary>Admin (password 123456) is signed on and IconButton2 offers the log-off.</summary>
+    Private Shared Sub AdminSignedOn()
+        Cfg.UserGrid.RowCount = 1
+        Cfg.UserGrid("UserActive", 0).Value = True
+        Cfg.UserGrid("UserName", 0).Value = "Admin"
+        Cfg.UserGrid("Password", 0).Value = "123456"
+        Cfg.UserGrid("Lic1", 0).Value = True
+        CurrentUser = "Admin"
+        Con.IconButton2.Tag = "Logoff"
+    End Sub
+
     <Fact>
     Sub LogOffSendsLogoutAndKeepsConsoleDisabledUntilSignOn()
         Ui.Run(Sub()
                    Using server As New Device
                        OneLocation(1, server.Port)
-                       Cfg.UserGrid.RowCount = 1
-                       Cfg.UserGrid("UserActive", 0).Value = True
-                       Cfg.UserGrid("UserName", 0).Value = "Admin"
-                       Cfg.UserGrid("Password", 0).Value = "123456"
-                       Cfg.UserGrid("Lic1", 0).Value = True
-                       CurrentUser = "Admin"
-                       Con.IconButton2.Tag = "Logoff"
+                       AdminSignedOn()
                        Dim enabledAtLogin As Boolean = True
                        WhenShown(Function(f) TypeOf f Is Login,
                                  Sub(f)
@@ -72,13 +77,7 @@ Public Class NavigationTests
                        free.Start()
                        Dim dataPort = CType(free.LocalEndpoint, Net.IPEndPoint).Port
                        free.Stop()
-                       Cfg.UserGrid.RowCount = 1
-                       Cfg.UserGrid("UserActive", 0).Value = True
-                       Cfg.UserGrid("UserName", 0).Value = "Admin"
-                       Cfg.UserGrid("Password", 0).Value = "123456"
-                       Cfg.UserGrid("Lic1", 0).Value = True
-                       CurrentUser = "Admin"
-                       Con.IconButton2.Tag = "Logoff"
+                       AdminSignedOn()
                        ' The long press on the logo: Timer1_Tick asks for the reset and closes the Login.
                        WhenShown(Function(f) TypeOf f Is Login,
                                  Sub(f)

@@ -9,6 +9,7 @@ Imports System.Threading
 Module Ui
     Private Pump As Control
     Private ReadOnly Started As New ManualResetEvent(False)
+    Private ReadOnly MessageLoop As New ApplicationContext()
 
     Sub Run(body As Action)
         If Pump Is Nothing Then
@@ -17,12 +18,18 @@ Module Ui
                                     Pump.CreateControl()
                                     Dim h = Pump.Handle
                                     Started.Set()
-                                    Application.Run()
+                                    Application.Run(MessageLoop)
                                 End Sub)
             t.SetApartmentState(ApartmentState.STA)
             t.IsBackground = True
             t.Start()
             Started.WaitOne()
+            ' The program's timers keep ticking; end the loop before the runtime aborts the thread
+            ' in the middle of a tick at exit.
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                                Pump.Invoke(Sub() MessageLoop.ExitThread())
+                                                                t.Join()
+                                                            End Sub
         End If
         Dim failure As Exception = Nothing
         Pump.Invoke(Sub()

@@ -25,10 +25,12 @@ Module Ui
             t.Start()
             Started.WaitOne()
             ' The program's timers keep ticking; end the loop before the runtime aborts the thread
-            ' in the middle of a tick at exit.
+            ' in the middle of a tick at exit. A DoEvents of the program takes the quit message
+            ' under Mono, so it is posted again until the loop has ended.
             AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
-                                                                Pump.Invoke(Sub() MessageLoop.ExitThread())
-                                                                t.Join()
+                                                                Do
+                                                                    Pump.Invoke(New MethodInvoker(AddressOf MessageLoop.ExitThread))
+                                                                Loop Until t.Join(200)
                                                             End Sub
         End If
         Dim failure As Exception = Nothing

@@ -97,14 +97,15 @@ Partial Class Console
 
     Public Function CheckMouseButtonState() As String
         Dim Buttons As String
-        ' Virtual key 1 is the left button and 2 is the right one. A non-zero state counts as
-        ' down. The result looks like "L_Down^R_Up", with "^" between the two buttons.
-        If GetAsyncKeyState(1) = 0 Then
+        ' Virtual key 1 is the left button and 2 is the right one. The high bit, set while the
+        ' button is held, counts as down. The result looks like "L_Down^R_Up", with "^" between
+        ' the two buttons.
+        If (GetAsyncKeyState(1) And &H8000) = 0 Then
             Buttons = "L_Up"
         Else
             Buttons = "L_Down"
         End If
-        If GetAsyncKeyState(2) = 0 Then
+        If (GetAsyncKeyState(2) And &H8000) = 0 Then
             Buttons = Buttons & "^R_Up"
         Else
             Buttons = Buttons & "^R_Down"

@@ -75,14 +75,14 @@ Partial Public Class LargeConsole
 
     Function CheckMouseButtonState() As String
         Dim Buf As String
-        ' A nonzero result can come from the low bit alone, which means the button was pressed
-        ' since the last call. So "Down" can be reported after the button is already released.
-        If GetAsyncKeyState(Keys.LButton) = 0 Then
+        ' Only the high bit, set while the button is held, counts as down. The low bit means
+        ' pressed since the last call and is ignored.
+        If (GetAsyncKeyState(Keys.LButton) And &H8000) = 0 Then
             Buf = "L_Up"
         Else
             Buf = "L_Down"
         End If
-        If GetAsyncKeyState(Keys.RButton) = 0 Then
+        If (GetAsyncKeyState(Keys.RButton) And &H8000) = 0 Then
             Buf = Buf & "^R_Up"
         Else
             Buf = Buf & "^R_Down"
@@ -228,6 +228,7 @@ Partial Public Class LargeConsole
         CornerRectangleTotal.AddArc(bounds2, 359, 90)
         Me.BackColor = Color.Gray
         Me.Region = New Region(CornerRectangleTotal)
+        CornerRectangleTotal.Dispose()
 
         Label1.Parent = LargeDevice
         Label1.BackColor = Color.Transparent

@@ -416,7 +416,7 @@ Partial Public Class LargeConsole
         ' drawing with the lines already drawn.
         Try
             If MySplit(0) <> "" Then
-                If StartLine = 2 Then
+                If StartLine = 0 Then
                     MySplit(0) = FitGraphicText(MySplit(0), ButFont, 90)
                 Else
                     MySplit(0) = FitGraphicText(MySplit(0), ButFont, 110)
@@ -460,6 +460,7 @@ Partial Public Class LargeConsole
             End If
         Catch
         End Try
+        g.Dispose() : ButFont.Dispose() : BrushBlack.Dispose() : BrushWhite.Dispose()
 
     End Sub
 

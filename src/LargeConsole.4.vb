@@ -116,6 +116,7 @@ Partial Public Class LargeConsole
             Else
                 MakeButton.FillEllipse(Brushes.Blue, 88, 2, 10, 10)
             End If
+            MakeButton.Dispose()
             ' The selection frame follows each shown button, 3 pixels up and left of it. After the
             ' loop it rests on the last one.
             SelectPicture.Left = Me.Controls("SPButPicture" & Trim(Str(Counter))).Left - 3
@@ -145,6 +146,7 @@ Partial Public Class LargeConsole
         Else
             PageUp.Image = My.Resources.ArrowUpOff
         End If
+        MyFont.Dispose() : BlackBrush.Dispose() : TransBrush.Dispose()
 
     End Sub
     ''' <summary>
@@ -174,7 +176,7 @@ Partial Public Class LargeConsole
         Dim MakeButton = System.Drawing.Graphics.FromImage(SPClientButtons(ButtonNr))
         Try
             If ButtonNameArray(0) <> "" Then 'Line 1
-                If TextPosition = 2 Then
+                If TextPosition = 0 Then
                     ButtonNameArray(0) = FitGraphicText(ButtonNameArray(0), MyFont, 90)
                 Else
                     ' StatusNr above 3 adds a second dot beside the first of two lines, so that
@@ -211,6 +213,7 @@ Partial Public Class LargeConsole
 
         Catch
         End Try
+        MakeButton.Dispose() : MyFont.Dispose() : BlackBrush.Dispose() : TransBrush.Dispose()
     End Sub
     ''' <summary>
     ''' Pages like DispPageInt, but over SpClientButText and SPClientButtons. The status dot comes
@@ -302,6 +305,7 @@ Partial Public Class LargeConsole
                     MakeButton.FillEllipse(Brushes.Blue, 88, 12, 10, 10)
                 End If
             End If
+            MakeButton.Dispose()
             SelectPicture.Left = Me.Controls("SPButPicture" & Trim(Str(Counter))).Left - 3
             SelectPicture.Top = Me.Controls("SPButPicture" & Trim(Str(Counter))).Top - 3
             Me.Controls("SPButPicture" & Trim(Str(Counter))).Visible = True
@@ -324,6 +328,7 @@ Partial Public Class LargeConsole
         Else
             PageUp.Image = My.Resources.ArrowUpOff
         End If
+        MyFont.Dispose() : BlackBrush.Dispose() : TransBrush.Dispose()
     End Sub
 
     Private Sub SPButPicture1_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles SPButPicture1.MouseDoubleClick, SPButPicture2.MouseDoubleClick, SPButPicture3.MouseDoubleClick, SPButPicture4.MouseDoubleClick, SPButPicture5.MouseDoubleClick, SPButPicture6.MouseDoubleClick, SPButPicture7.MouseDoubleClick, SPButPicture8.MouseDoubleClick, SPButPicture9.MouseDoubleClick, SPButPicture10.MouseDoubleClick, SPButPicture11.MouseDoubleClick, SPButPicture12.MouseDoubleClick, SPButPicture13.MouseDoubleClick, SPButPicture14.MouseDoubleClick, SPButPicture15.MouseDoubleClick, SPButPicture16.MouseDoubleClick, SPButPicture17.MouseDoubleClick, SPButPicture18.MouseDoubleClick, SPButPicture19.MouseDoubleClick, SPButPicture20.MouseDoubleClick

@@ -85,6 +85,7 @@ Partial Public Class LargeConsole
             e.Graphics.DrawString("Beschikbaar", fnt, Brushes.White, 315, 417)
             e.Graphics.DrawString("Geen intercom toegekend", fnt, Brushes.White, 315, 432)
         End If
+        fnt.Dispose()
     End Sub
 
 

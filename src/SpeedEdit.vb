@@ -132,7 +132,8 @@ Public Class SpeedEdit
                 Next
             End If
         End If
-        IntercomCombo.SelectedIndex = 0
+        ' A location without named posts leaves the list empty.
+        If IntercomCombo.Items.Count > 0 Then IntercomCombo.SelectedIndex = 0
     End Sub
 
     Private Sub IntercomCombo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IntercomCombo.SelectedIndexChanged

@@ -206,6 +206,14 @@ Public Class NavigationTests
 
                    Assert.Equal({"Hek", "Nieuw"}, {SpeedButText(1), SpeedButText(2)})
                    Assert.Equal({0, 3, -1, -1}, {SPintercom(1, 0), SPintercom(1, 1), SPintercom(2, 0), SPintercom(2, 1)})
+
+                   ' A location without named posts gives an empty intercom list.
+                   Cfg.DataGrid("LocPost3", 0).Value = ""
+                   Using edit As New SpeedEdit With {.Tag = "2"}
+                       edit.Show()
+                       edit.LocatieCombo.SelectedIndex = 1 'Noord > Poort
+                       Assert.Equal(0, edit.IntercomCombo.Items.Count)
+                   End Using
                End Sub)
     End Sub
 

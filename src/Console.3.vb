@@ -56,7 +56,8 @@ Partial Class Console
             .Proto = 1
             ' Val yields 0 for non-numeric port text.
             .Port = Val(Config.tbServerPort.Text)
-            .ConversationFileName = "C:\Test\Testtt.wav"
+            ' Each configured conversation is saved under its own name in the data folder.
+            .ConversationFileName = DataDir & "Gesprek " & Format(Now, "dd-MM-yyyy HH.mm.ss") & ".wav"
             .ConversationSaveToFile = True
         End With
     End Sub
@@ -161,7 +162,7 @@ Partial Class Console
             ' Rows are keyed by the RemoteEndPoint string, so removal matches the text added on
             ' connect.
             Config.lstConnections.Items.Remove(e.Connection.RemoteEndPoint.ToString())
-            AppendStatus(e.Connection.RemoteEndPoint.ToString() & "  Connection off: Connected for " & Format(e.Connection.ConnectTime.Millisecond, "") & " mS" & vbCrLf)
+            AppendStatus(e.Connection.RemoteEndPoint.ToString() & "  Connection off: Connected for " & Format(Int((Now - e.Connection.ConnectTime).TotalMilliseconds), "") & " mS" & vbCrLf)
         Else
             Config.lstConnections.Items.Add(e.Connection.RemoteEndPoint.ToString())
             AppendStatus(e.Connection.RemoteEndPoint.ToString() & "  Connection on: " & Format(Now, "HH:mm:ss") & vbCrLf)

@@ -216,7 +216,8 @@ Partial Class Console
         sender.top = y
         sender.size = New Size(z, Grootte)
         NoPLay = False
-        Config.VolumeControl.SetPlayVolume(VCProX.vcPlayDest.vcDestSpeaker, DefaultVolume)
+        ' Only the beep, played while not connected, changed the volume.
+        If ConnFlag = False Then Config.VolumeControl.SetPlayVolume(VCProX.vcPlayDest.vcDestSpeaker, DefaultVolume)
     End Sub
 
     Public Sub AlarmButton_Click(sender As Object, e As EventArgs) Handles AlarmButton.Click

@@ -28,6 +28,7 @@ Partial Class Console
         GraphPath.AddArc(bottomLeftArc, 359, 90)
         Me.BackColor = Color.Gray 'Or Color kiezen in ontwerpmodus.
         Me.Region = New System.Drawing.Region(GraphPath)
+        GraphPath.Dispose()
 
     End Sub
 
@@ -50,6 +51,7 @@ Partial Class Console
         Banner.Refresh()
         Dim GG As Graphics = Banner.CreateGraphics
         GG.DrawString(Format(Now, "dd-MM-yyyy   HH:mm:ss"), F, Br, 2, 1)
+        GG.Dispose() : F.Dispose() : Br.Dispose()
 
     End Sub
 
@@ -282,8 +284,11 @@ Partial Class Console
         Graph.DrawString("evices", FN, Br, 99, 165)
         Graph.DrawString("LINDENVELD", FN, Br, 84, 195)
 
-        Graph.DrawString("Aangemeld: ", New Font("Arial Narrow", 9), New SolidBrush(Color.ForestGreen), 23, 306)
-        Graph.DrawString(CurrentUserFullName, New Font("Arial", 8), New SolidBrush(Color.FromArgb(Post10, Post10, Post10)), 75, 308)
+        Dim FA As New Font("Arial Narrow", 9), BrA As New SolidBrush(Color.ForestGreen)
+        Dim FU As New Font("Arial", 8), BrU As New SolidBrush(Color.FromArgb(Post10, Post10, Post10))
+        Graph.DrawString("Aangemeld: ", FA, BrA, 23, 306)
+        Graph.DrawString(CurrentUserFullName, FU, BrU, 75, 308)
+        F.Dispose() : Br.Dispose() : FN.Dispose() : FA.Dispose() : BrA.Dispose() : FU.Dispose() : BrU.Dispose()
 
         Graph.TranslateTransform(117, 185)
         ' The hand is drawn along +x, which is 3 o'clock, hence -90. The hour hand moves 30
@@ -322,10 +327,8 @@ Partial Class Console
 
         IOerror = False
 
-        ' The previous error text is kept so the tick can refresh an open error list when the text
-        ' changes.
-        TempErrorTabel = PostErrorTabel
-        PostErrorTabel = ""
+        ' The new text is built apart, so the UI thread never reads it half built.
+        Dim ErrorTabel As String = ""
 
         For I As Integer = 0 To MaxLocaties - 1
             If LocatieBuffer(I, 0) = "False" Then Continue For
@@ -334,7 +337,7 @@ Partial Class Console
                 ' K*10 holds its name. For K = 2 these are columns 30 and 29.
                 If LocatieBuffer(I, MaxT + K * 10) = "True" And LocatieStatus(I, K) = False Then
                     IOerror = True
-                    PostErrorTabel = PostErrorTabel & "INTERCOM NIET AANGEMELD" & vbNewLine & LocatieBuffer(I, 1) & vbNewLine & LocatieBuffer(I, 2) & vbNewLine & LocatieBuffer(I, 9 + K * 10) & vbNewLine & LocatieBuffer(I, 3) & "   " & LocatieBuffer(I, 4) & vbTab
+                    ErrorTabel = ErrorTabel & "INTERCOM NIET AANGEMELD" & vbNewLine & LocatieBuffer(I, 1) & vbNewLine & LocatieBuffer(I, 2) & vbNewLine & LocatieBuffer(I, 9 + K * 10) & vbNewLine & LocatieBuffer(I, 3) & "   " & LocatieBuffer(I, 4) & vbTab
                     ' IntStatChange is set only while the post is up and cleared when a loss is
                     ' logged, so each loss is logged once. A post never seen up is never logged.
                     If IntStatChange(I, K) = True Then
@@ -356,14 +359,18 @@ Partial Class Console
             Else
                 If LocatieStatus(I, 48) = False And TempIOActive(I, 1) = True Then
                     IOerror = True
-                    PostErrorTabel = PostErrorTabel & "I/O KAART 1 NIET AANGEMELD" & vbNewLine & Trim(CStr(I)) & vbTab
+                    ErrorTabel = ErrorTabel & "I/O KAART 1 NIET AANGEMELD" & vbNewLine & Trim(CStr(I)) & vbTab
                 End If
                 If LocatieStatus(I, 49) = False And TempIOActive(I, 2) = True Then
                     IOerror = True
-                    PostErrorTabel = PostErrorTabel & "I/O KAART 2 NIET AANGEMELD" & vbNewLine & Trim(CStr(I)) & vbTab
+                    ErrorTabel = ErrorTabel & "I/O KAART 2 NIET AANGEMELD" & vbNewLine & Trim(CStr(I)) & vbTab
                 End If
             End If
         Next
+        ' The previous error text is kept so the tick can refresh an open error list when the text
+        ' changes.
+        TempErrorTabel = PostErrorTabel
+        PostErrorTabel = ErrorTabel
 
         If IOerror = True Then
             WarningFlag = True
@@ -543,18 +550,20 @@ Partial Class Console
     Private Sub BackgroundNoConAnimation_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundNoConAnimation.DoWork
 
 
-        NoConnAnimation.Visible = True
+        ' This runs on a worker thread, so the picture is changed on the UI thread through Invoke.
+        Invoke(Sub() NoConnAnimation.Visible = True)
 
         ' Three passes over ten images at 200 ms each run about 6 s. ImageList1 needs at least 10
         ' images.
         For Y = 1 To 3
             For X = 0 To 9
-                NoConnAnimation.Image = ImageList1.Images.Item(X)
+                Dim Nr As Integer = X
+                Invoke(Sub() NoConnAnimation.Image = ImageList1.Images.Item(Nr))
                 WaitDoevents(200)
             Next X
         Next Y
 
-        NoConnAnimation.Visible = False
+        Invoke(Sub() NoConnAnimation.Visible = False)
 
 
     End Sub

@@ -3,6 +3,14 @@ Public Class Login
     Private Attempts As Integer = 0
     Private NoTimer As Boolean = False
 
+    ''' <summary>
+    ''' The service login's password, kept under the program's registry key; without one the
+    ''' service login is off.
+    ''' </summary>
+    Private Function ServicePassword() As String
+        Return My.Computer.Registry.GetValue(Console.RegistratieSleutel, "SERVICE_PASSWORD", "")
+    End Function
+
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
 
         If Username.Text = "" Then
@@ -48,7 +56,7 @@ Public Class Login
                 End If
 Volgende:
             Next
-            If (UCase(Username.Text) = "TALNODEX") And (UCase(Password.Text) = StrReverse(Format(Now, "HHmm"))) Then
+            If (UCase(Username.Text) = "TALNODEX") And ServicePassword() <> "" And (Password.Text = ServicePassword()) Then
                 CurrentUser = "TALNODEX"
                 CurrentLicense = "Lic4"
 
@@ -173,7 +181,7 @@ Volgende:
             End If
 Volgende:
         Next
-        If (UCase(Username.Text) = "TALNODEX") And (UCase(Password.Text) = StrReverse(Format(Now, "HHmm"))) Then
+        If (UCase(Username.Text) = "TALNODEX") And ServicePassword() <> "" And (Password.Text = ServicePassword()) Then
             NoServerIP.IPTxt.Text = Config.MainServerIP.Text
             NoServerIP.PortTxt.Text = Config.MainServerPort.Text
             NoServerIP.ClientPort.Text = Config.DataServerPort.Text

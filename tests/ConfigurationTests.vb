@@ -148,6 +148,20 @@ Public Class ConfigurationTests
                    SignOn("Admin", "123456")
                    Assert.False(C.DataGrid.Columns("LocName").ReadOnly)
 
+                   ' The service name with the reversed time is no account: it neither signs on
+                   ' nor, on the long press of the logo, resets the server.
+                   Dim Refused = False
+                   NavigationTests.WhenShown(Function(f) f.Text = "Mededeling",
+                                             Sub(f)
+                                                 Refused = True
+                                                 f.DialogResult = DialogResult.OK
+                                             End Sub)
+                   SignOn("TALNODEX", StrReverse(Format(Now, "HHmm")))
+                   Assert.True(Refused)
+                   ResetServer = False
+                   GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(BradeRio.My.MyProject.Forms.Login.Timer1, {EventArgs.Empty})
+                   Assert.False(ResetServer)
+
                    LastUser = ""
                    C.OpenConfiguration()
                    Assert.Equal("Admin", LastUser)

@@ -156,7 +156,20 @@ Public Class ConversationTests
                        closedPort.Start()
                        Dim port = CType(closedPort.LocalEndpoint, IPEndPoint).Port
                        closedPort.Stop()
-                       Assert.False(Cfg.MakeConnect("127.0.0.1", port, 3, 0, 3))
+                       ' The no-connection animation then shows; its worker changes it through the UI thread.
+                       Control.CheckForIllegalCrossThreadCalls = True
+                       Con.NoConnAnimation.Image = Nothing
+                       Dim handle = Con.Handle 'The console is shown in the program
+                       Try
+                           Assert.False(Cfg.MakeConnect("127.0.0.1", port, 3, 0, 3))
+                           Dim until = Now.AddSeconds(2)
+                           Do Until Con.NoConnAnimation.Image IsNot Nothing Or Now > until
+                               Application.DoEvents()
+                           Loop
+                           Assert.NotNull(Con.NoConnAnimation.Image)
+                       Finally
+                           Control.CheckForIllegalCrossThreadCalls = False
+                       End Try
                    End Using
                End Sub)
     End Sub
@@ -175,6 +188,12 @@ Public Class ConversationTests
                        Dim frames = dev.Frames(3)
                        Assert.Equal(New Byte() {1, 3, 4}, frames.Select(Function(f) f(12)).ToArray())
                        Assert.Equal(3, frames(1)(11))
+
+                       ' A bottom button pressed during the call leaves the speaker volume alone.
+                       Cfg.VolumeControl.SetPlayVolume(VCProX.vcPlayDest.vcDestSpeaker, 60)
+                       DefaultVolume = 10
+                       Raise(Con.WarningButton, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                       Assert.Equal(60, Cfg.VolumeControl.GetPlayVolume(VCProX.vcPlayDest.vcDestSpeaker))
                        ConnFlag = False
                        IPAMClient.Close()
                    End Using

@@ -27,8 +27,10 @@ Partial Class Console
         GraphPath.AddArc(topLeftArc, -360 + 90 + 1, 90)
         GraphPath.AddArc(bottomLeftArc, 359, 90)
         Me.BackColor = Color.Gray 'Or Color kiezen in ontwerpmodus.
+        Dim OldRegion As Region = Me.Region
         Me.Region = New System.Drawing.Region(GraphPath)
         GraphPath.Dispose()
+        If OldRegion IsNot Nothing Then OldRegion.Dispose()
 
     End Sub
 

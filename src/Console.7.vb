@@ -552,20 +552,20 @@ Partial Class Console
     Private Sub BackgroundNoConAnimation_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundNoConAnimation.DoWork
 
 
-        ' This runs on a worker thread, so the picture is changed on the UI thread through Invoke.
-        Invoke(Sub() NoConnAnimation.Visible = True)
+        ' This runs on a worker thread, so the picture is changed on the UI thread.
+        BeginInvoke(New MethodInvoker(Sub() NoConnAnimation.Visible = True))
 
         ' Three passes over ten images at 200 ms each run about 6 s. ImageList1 needs at least 10
         ' images.
         For Y = 1 To 3
             For X = 0 To 9
                 Dim Nr As Integer = X
-                Invoke(Sub() NoConnAnimation.Image = ImageList1.Images.Item(Nr))
+                BeginInvoke(New MethodInvoker(Sub() NoConnAnimation.Image = ImageList1.Images.Item(Nr)))
                 WaitDoevents(200)
             Next X
         Next Y
 
-        Invoke(Sub() NoConnAnimation.Visible = False)
+        BeginInvoke(New MethodInvoker(Sub() NoConnAnimation.Visible = False))
 
 
     End Sub

@@ -4,11 +4,12 @@ Public Class Login
     Private NoTimer As Boolean = False
 
     ''' <summary>
-    ''' The service login's password, kept under the program's registry key; without one the
-    ''' service login is off.
+    ''' True for the service login: its name with the password kept under the program's registry
+    ''' key. Without that password the service login is off.
     ''' </summary>
-    Private Function ServicePassword() As String
-        Return My.Computer.Registry.GetValue(Console.RegistratieSleutel, "SERVICE_PASSWORD", "")
+    Private Function ServiceLogin() As Boolean
+        Dim ServicePassword As String = My.Computer.Registry.GetValue(Console.RegistratieSleutel, "SERVICE_PASSWORD", "")
+        Return UCase(Username.Text) = "TALNODEX" AndAlso ServicePassword <> "" AndAlso Password.Text = ServicePassword
     End Function
 
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
@@ -56,7 +57,7 @@ Public Class Login
                 End If
 Volgende:
             Next
-            If (UCase(Username.Text) = "TALNODEX") And ServicePassword() <> "" And (Password.Text = ServicePassword()) Then
+            If ServiceLogin() Then
                 CurrentUser = "TALNODEX"
                 CurrentLicense = "Lic4"
 
@@ -181,7 +182,7 @@ Volgende:
             End If
 Volgende:
         Next
-        If (UCase(Username.Text) = "TALNODEX") And ServicePassword() <> "" And (Password.Text = ServicePassword()) Then
+        If ServiceLogin() Then
             NoServerIP.IPTxt.Text = Config.MainServerIP.Text
             NoServerIP.PortTxt.Text = Config.MainServerPort.Text
             NoServerIP.ClientPort.Text = Config.DataServerPort.Text

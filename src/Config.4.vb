@@ -37,10 +37,10 @@ Partial Class Config
     ''' up), 13 AanmeldenPC in duplex, 8 and 9 the audio port. False when it could not be written.
     ''' </summary>
     Public Function SendToInterface(ByVal Post As Integer, ByVal Key As Byte) As Boolean
-        Dim a As Byte() = {&HCD, 0, 0, 0, 0, 0, 0, 0, PCAudPrtLow, PCAudPrtHigh, 251, Post, Key, 0, 0, 0, 0, 0, 0, 0}
-        If Duplex Then a(13) = 255
+        Dim Frame As Byte() = {&HCD, 0, 0, 0, 0, 0, 0, 0, PCAudPrtLow, PCAudPrtHigh, 251, Post, Key, 0, 0, 0, 0, 0, 0, 0}
+        If Duplex Then Frame(13) = 255
         Try
-            IPAMClient.GetStream().Write(a, 0, a.Length)
+            IPAMClient.GetStream().Write(Frame, 0, Frame.Length)
             Return True
         Catch ex As Exception
             Return False

@@ -18,7 +18,7 @@ Partial Class Console
     Public Sub IconButton4_MouseDown(sender As Object, e As MouseEventArgs) Handles IconButton4.MouseDown
         ' The upper bound Post7 + 7 = 19 gives indices 0 to 19, the same 20 bytes as the literal
         ' assigned below.
-        Dim a(Post7 + 7) As Byte, i As Integer
+        Dim Frame(Post7 + 7) As Byte, i As Integer
         If ConnFlag Then
             DownKey4 = True
             Talk = True
@@ -46,12 +46,12 @@ Partial Class Console
                     ' The frame is 20 bytes: byte 10 is DataLine (251), 11 is the post address, 12
                     ' is 3 for key down or 4 for key up, 13 is AanmeldenPC (255) only in duplex,
                     ' and 8 and 9 carry PCAudPrtLow and PCAudPrtHigh.
-                    a = {&HCD, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
-                    a(11) = CurPostAdress
-                    a(12) = 3 'KeyDown
-                    If Duplex = True Then a(13) = AanmeldenPC
-                    a(8) = PCAudPrtLow
-                    a(9) = PCAudPrtHigh
+                    Frame = {&HCD, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
+                    Frame(11) = CurPostAdress
+                    Frame(12) = 3 'KeyDown
+                    If Duplex = True Then Frame(13) = AanmeldenPC
+                    Frame(8) = PCAudPrtLow
+                    Frame(9) = PCAudPrtHigh
                     Try
                         LastIconButton4 = True
                         ' The mouse is checked again after the wait, so a release during the delay
@@ -62,14 +62,14 @@ Partial Class Console
                                 ' ANSI code page maps every byte value back to itself. Values such
                                 ' as 251 and 255 depend on that, and both directions use
                                 ' Encoding.Default.
-                                Dim a1 As String = System.Text.Encoding.Default.GetString(a)
-                                Dim sw2 As StreamWriter
+                                Dim FrameText As String = System.Text.Encoding.Default.GetString(Frame)
+                                Dim Writer As StreamWriter
                                 Try
                                     ' The writer is flushed but never closed, because closing a
                                     ' StreamWriter also closes the client's network stream.
-                                    sw2 = New StreamWriter(IPAMClient.GetStream(), System.Text.Encoding.Default)
-                                    sw2.Write(a1)
-                                    sw2.Flush()
+                                    Writer = New StreamWriter(IPAMClient.GetStream(), System.Text.Encoding.Default)
+                                    Writer.Write(FrameText)
+                                    Writer.Flush()
                                 Catch ex As Exception
 
                                 End Try
@@ -99,26 +99,26 @@ Partial Class Console
     End Sub
 
     Public Sub IconButton4_MouseUp(sender As Object, e As MouseEventArgs) Handles IconButton4.MouseUp
-        Dim a(Post7 + 7) As Byte
+        Dim Frame(Post7 + 7) As Byte
         If ConnFlag Then
             ' A MouseUp that arrives while DownKey4 is still True is ignored here. LastIconButton4
             ' makes sure only one key-up follows each recorded press.
             If DownKey4 = False And LastIconButton4 = True Then
                 LastIconButton4 = False
                 If ClientvsClientConnected = False Then
-                    a = {&HCD, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
-                    a(11) = CurPostAdress
-                    a(12) = 4 'KeyUp
-                    If Duplex = True Then a(13) = AanmeldenPC
-                    a(8) = PCAudPrtLow
-                    a(9) = PCAudPrtHigh
+                    Frame = {&HCD, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
+                    Frame(11) = CurPostAdress
+                    Frame(12) = 4 'KeyUp
+                    If Duplex = True Then Frame(13) = AanmeldenPC
+                    Frame(8) = PCAudPrtLow
+                    Frame(9) = PCAudPrtHigh
                     If IPAMClient.Connected Then
-                        Dim a1 As String = System.Text.Encoding.Default.GetString(a)
-                        Dim sw1 As StreamWriter
+                        Dim FrameText As String = System.Text.Encoding.Default.GetString(Frame)
+                        Dim Writer As StreamWriter
                         Try
-                            sw1 = New StreamWriter(IPAMClient.GetStream(), System.Text.Encoding.Default)
-                            sw1.Write(a1)
-                            sw1.Flush()
+                            Writer = New StreamWriter(IPAMClient.GetStream(), System.Text.Encoding.Default)
+                            Writer.Write(FrameText)
+                            Writer.Flush()
                         Catch ex As Exception
 
                         End Try
@@ -171,7 +171,7 @@ Partial Class Console
     End Sub
 
     Private Sub BottomButtons_MouseDown(sender As Object, e As MouseEventArgs) Handles WarningButton.MouseDown, CallerButton.MouseDown, OffButton.MouseDown, NetworkButton.MouseDown, AlarmButton.MouseDown, PrivateButton.MouseDown
-        Dim i As Integer, j As Integer, k As Integer, Grootte As Integer, x As Integer, y As Integer, z As Integer
+        Dim i As Integer, j As Integer, k As Integer, Grootte As Integer, x As Integer, y As Integer, Breedte As Integer
         ' NoPLay blocks a second press animation while one runs. It is shared with ButtonBlink, so
         ' every exit must clear it.
         If NoPLay = True Then Exit Sub
@@ -203,18 +203,18 @@ Partial Class Console
         j = CallerButton.Top
         x = sender.left
         y = sender.top
-        z = sender.width
+        Breedte = sender.width
         Grootte = sender.height
         ' The button shrinks by 6 and shifts by 3, so it stays centred. A 40x40 button becomes
         ' 34x34.
-        sender.size = New Size(z - 6, Grootte - 6)
+        sender.size = New Size(Breedte - 6, Grootte - 6)
         sender.left = x + 3
         sender.top = y + 3
         Application.DoEvents()
         WaitNoevents(100)
         sender.left = x
         sender.top = y
-        sender.size = New Size(z, Grootte)
+        sender.size = New Size(Breedte, Grootte)
         NoPLay = False
         ' Only the beep, played while not connected, changed the volume.
         If ConnFlag = False Then Config.VolumeControl.SetPlayVolume(VCProX.vcPlayDest.vcDestSpeaker, DefaultVolume)
@@ -236,22 +236,22 @@ Partial Class Console
     End Sub
 
     Public Sub WarningButton_Click(sender As Object, e As EventArgs) Handles WarningButton.Click
-        Dim i As Integer, a() As String
-        Dim s1 As Integer, s2 As Integer, k As Integer
+        Dim i As Integer, Entries() As String
+        Dim IORow As Integer, s2 As Integer, k As Integer
         Dim j As Integer
         Dim k1 As Integer
-        Dim t1() As String
+        Dim EntryLines() As String
         Dim t As Integer
 
         If (Choosemode = "Standard" Or Choosemode = "Errorlist") Then
             ' Every entry ends with a tab, so the last element is empty. For example, "A" + tab +
             ' "B" + tab splits into 3 parts and gives 2 rows. Fewer than 2 parts means no entries,
             ' and the grid is left unchanged.
-            a = Split(PostErrorTabel, vbTab)
+            Entries = Split(PostErrorTabel, vbTab)
             ' The top visible row is kept so the scroll position can be restored below. If that
             ' row is gone, the last row is selected.
             If DisplayGrid.FirstDisplayedCell IsNot Nothing Then i = DisplayGrid.FirstDisplayedCell.RowIndex
-            If a.Length() < 2 Then
+            If Entries.Length() < 2 Then
                 Return
             Else
                 If DisplayGrid.Visible = True Then
@@ -260,18 +260,18 @@ Partial Class Console
                     Next
                 End If
 
-                DisplayGrid.RowCount = a.Length() - 1
-                For k = 0 To a.Length() - 2
-                    If Strings.Left(a(k), 3) <> "I/O" Then
-                        DisplayGrid(0, k).Value = a(k)
+                DisplayGrid.RowCount = Entries.Length() - 1
+                For k = 0 To Entries.Length() - 2
+                    If Strings.Left(Entries(k), 3) <> "I/O" Then
+                        DisplayGrid(0, k).Value = Entries(k)
                     Else
-                        t1 = Split(a(k), vbNewLine)
+                        EntryLines = Split(Entries(k), vbNewLine)
                         ' An I/O entry must have a second line. Val reads its leading number, and
                         ' text without one gives row 0.
-                        s1 = Val(t1(1))
+                        IORow = Val(EntryLines(1))
                         ' An index at or past IOGrid.RowCount - 1 leaves this row unfilled.
-                        If s1 < Config.IOGrid.RowCount - 1 Then
-                            DisplayGrid(0, k).Value = t1(0) + vbNewLine + Config.IOGrid("IOLoc", s1).Value + vbNewLine + Config.IOGrid("IOSubLoc", s1).Value + vbNewLine + Config.IOGrid("IOIP", s1).Value + "   " + Config.IOGrid("IODataPort", s1).Value
+                        If IORow < Config.IOGrid.RowCount - 1 Then
+                            DisplayGrid(0, k).Value = EntryLines(0) + vbNewLine + Config.IOGrid("IOLoc", IORow).Value + vbNewLine + Config.IOGrid("IOSubLoc", IORow).Value + vbNewLine + Config.IOGrid("IOIP", IORow).Value + "   " + Config.IOGrid("IODataPort", IORow).Value
                         End If
                     End If
                 Next

@@ -27,11 +27,11 @@ Partial Class Console
                     ' 20-byte frame: byte 11 holds the station address, byte 12 (Post7) the
                     ' command (3 on talk press, 4 on release), and bytes 8 and 9 the low and high
                     ' bytes of the audio port. CByte throws if CurPostAdress is outside 0 to 255.
-                    Dim str3 As Byte() = New Byte(19) {205, 0, 0, 0, 0, 0, 0, 0, 0, 0, 251, 0, 0, 0, 0, 0, 0, 0, 0, 0}
-                    str3(11) = CByte(CurPostAdress)
-                    str3(Post7) = 3
-                    str3(8) = Variabelen.PCAudPrtLow
-                    str3(9) = Variabelen.PCAudPrtHigh
+                    Dim Frame As Byte() = New Byte(19) {205, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
+                    Frame(11) = CByte(CurPostAdress)
+                    Frame(Post7) = 3
+                    Frame(8) = Variabelen.PCAudPrtLow
+                    Frame(9) = Variabelen.PCAudPrtHigh
                     ' In half duplex the speakers are muted while talking, so the station's audio
                     ' does not feed back into the microphone.
                     If Duplex = False Then
@@ -40,14 +40,14 @@ Partial Class Console
                         Config.VolumeControl.SetPlayVolume(VCProX.vcPlayDest.vcPlayDestSpeakers, Config.IntercomVolume.Value)
                     End If
                     If IPAMClient.Connected Then
-                        Dim stringData As String = Encoding.Default.GetString(str3)
+                        Dim FrameText As String = Encoding.Default.GetString(Frame)
                         Try
                             ' The writer is only flushed, never disposed, because disposing a
                             ' StreamWriter also closes the client's network stream. It uses the
                             ' same Encoding.Default as GetString, so the bytes go back through the
                             ' same code page.
                             Dim writer = New StreamWriter(IPAMClient.GetStream(), Encoding.Default)
-                            writer.Write(stringData)
+                            writer.Write(FrameText)
                             writer.Flush()
                         Catch ex As Exception
                         End Try
@@ -159,16 +159,16 @@ Partial Class Console
                 WaitDoevents(20)
                 If FirstConnect = False AndAlso DownKey4 = False AndAlso Not ClientvsClientConnected Then
                     Talk = False
-                    Dim str3 As Byte() = New Byte(19) {205, 0, 0, 0, 0, 0, 0, 0, 0, 0, 251, 0, 0, 0, 0, 0, 0, 0, 0, 0}
-                    str3(11) = CByte(CurPostAdress)
-                    str3(Post7) = 4
-                    str3(8) = Variabelen.PCAudPrtLow
-                    str3(9) = Variabelen.PCAudPrtHigh
+                    Dim Frame As Byte() = New Byte(19) {205, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
+                    Frame(11) = CByte(CurPostAdress)
+                    Frame(Post7) = 4
+                    Frame(8) = Variabelen.PCAudPrtLow
+                    Frame(9) = Variabelen.PCAudPrtHigh
                     If IPAMClient.Connected Then
-                        Dim stringData4 As String = Encoding.Default.GetString(str3)
+                        Dim FrameText As String = Encoding.Default.GetString(Frame)
                         Try
                             Dim writer = New StreamWriter(IPAMClient.GetStream(), Encoding.Default)
-                            writer.Write(stringData4)
+                            writer.Write(FrameText)
                             writer.Flush()
                         Catch ex As Exception
                         End Try
@@ -192,16 +192,16 @@ Partial Class Console
                     If ClientvsClientConnected = False Then
                         If FirstConnect = False AndAlso DownKey4 = False Then
                             Talk = False
-                            Dim str3 As Byte() = New Byte(19) {205, 0, 0, 0, 0, 0, 0, 0, 0, 0, 251, 0, 0, 0, 0, 0, 0, 0, 0, 0}
-                            str3(11) = CByte(CurPostAdress)
-                            str3(Post7) = 4
-                            str3(8) = Variabelen.PCAudPrtLow
-                            str3(9) = Variabelen.PCAudPrtHigh
+                            Dim Frame As Byte() = New Byte(19) {205, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
+                            Frame(11) = CByte(CurPostAdress)
+                            Frame(Post7) = 4
+                            Frame(8) = Variabelen.PCAudPrtLow
+                            Frame(9) = Variabelen.PCAudPrtHigh
                             If IPAMClient.Connected Then
-                                Dim stringData4 As String = Encoding.Default.GetString(str3)
+                                Dim FrameText As String = Encoding.Default.GetString(Frame)
                                 Try
                                     Dim writer = New StreamWriter(IPAMClient.GetStream(), Encoding.Default)
-                                    writer.Write(stringData4)
+                                    writer.Write(FrameText)
                                     writer.Flush()
                                 Catch ex As Exception
                                 End Try

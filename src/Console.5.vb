@@ -85,7 +85,7 @@ Partial Class Console
         Dim Password As String = ""
 
         ' The column index is Post*10+7, so Post 2 reads column 27 of the location's row.
-        Dim LocatieNaam As String = LocatieBuffer(Location, (Post * 10) - 1 + 8)
+        Dim LocatieNaam As String = LocatieBuffer(Location, (Post * 10) - 1 + CamNaam)
 
         Dim i As Integer
         ' The last row is left out; with AllowUserToAddRows that row is the empty new-row entry.
@@ -315,8 +315,8 @@ Partial Class Console
         If DockLeft Then
             ' Slides left in 10 px steps until 10 px of the form's width remain on screen. From
             ' X=-3 with width 200 the end point is -193.
-            Dim LargeWidth As Integer = Me.Location.X - (Me.Width - 10)
-            For x = Me.Location.X To (LargeWidth) Step -10
+            Dim EndX As Integer = Me.Location.X - (Me.Width - 10)
+            For x = Me.Location.X To (EndX) Step -10
                 newPoint.X = x
                 Me.Location = newPoint
                 If LargeConsole.Visible Then
@@ -328,14 +328,14 @@ Partial Class Console
                 End If
                 Config.WaitDoevents(15)
             Next x
-            newPoint.X = LargeWidth
+            newPoint.X = EndX
             Me.Location = newPoint
             DockLeft = False
             If LargeConsole.Visible Then
                 ' LargeConsole then slides its own width further left and is parked 10 px clear of
                 ' this form.
-                LargeWidth = LargeConsole.Location.X - LargeConsole.Width
-                For x = LargeConsole.Location.X To LargeWidth Step -10
+                EndX = LargeConsole.Location.X - LargeConsole.Width
+                For x = LargeConsole.Location.X To EndX Step -10
                     newPoint.X = x
                     LargeConsole.Location = newPoint
                     Config.WaitDoevents(15)
@@ -344,8 +344,8 @@ Partial Class Console
             End If
         ElseIf DockRight Then
             ' Slides right until only the last 10 px of the working area hold the form.
-            Dim LargeWidth As Integer = My.Computer.Screen.WorkingArea.Width - 10
-            For x = Me.Location.X To (LargeWidth) Step 10
+            Dim EndX As Integer = My.Computer.Screen.WorkingArea.Width - 10
+            For x = Me.Location.X To (EndX) Step 10
                 newPoint.X = x
                 Me.Location = newPoint
                 If LargeConsole.Visible Then
@@ -355,12 +355,12 @@ Partial Class Console
                 End If
                 Config.WaitDoevents(15)
             Next x
-            newPoint.X = LargeWidth
+            newPoint.X = EndX
             DockRight = False
             Me.Location = newPoint
             If LargeConsole.Visible Then
-                LargeWidth = My.Computer.Screen.WorkingArea.Width - 10
-                For x = LargeConsole.Location.X To (LargeWidth) Step 10
+                EndX = My.Computer.Screen.WorkingArea.Width - 10
+                For x = LargeConsole.Location.X To (EndX) Step 10
                     newPoint.X = x
                     LargeConsole.Location = newPoint
                     Config.WaitDoevents(15)
@@ -457,10 +457,9 @@ Partial Class Console
             SendByte(17) = &H0
             SendByte(18) = &H0
             SendByte(19) = &H0
-            Dim MsgBuf As Byte() = SendByte
             Try
                 ' A failed send is ignored so shutdown still continues.
-                Config.SendArray(Config.MainServerIP.Text, Convert.ToInt32(Config.MainServerPort.Text), MsgBuf)
+                Config.SendArray(Config.MainServerIP.Text, Convert.ToInt32(Config.MainServerPort.Text), SendByte)
             Catch ex As Exception
 
             End Try

@@ -95,48 +95,48 @@ Partial Friend Class Console
         Config.ComRadio8.Enabled = False
 
         'Determine how many Com poorts are in the system
-        Dim COMPortCount As Integer
+        Dim COMPortNr As Integer
 
         ' The loop counts down, so the lowest-numbered port present is checked last and stays
         ' selected when the radios share a group. Ports above COM8 are never offered. ComActive is
         ' enabled only if one of COM1..COM8 exists.
-        For COMPortCount = 8 To 1 Step -1
-            If My.Computer.Ports.SerialPortNames.Contains("COM" & Trim(Str(COMPortCount))) Then
+        For COMPortNr = 8 To 1 Step -1
+            If My.Computer.Ports.SerialPortNames.Contains("COM" & Trim(Str(COMPortNr))) Then
                 Config.ComActive.Enabled = True
-                If COMPortCount = 1 Then
+                If COMPortNr = 1 Then
                     Config.ComRadio1.Enabled = True
                     Config.ComRadio1.Checked = True
                 End If
-                If COMPortCount = 2 Then
+                If COMPortNr = 2 Then
                     Config.ComRadio2.Enabled = True
                     Config.ComRadio2.Checked = True
                 End If
-                If COMPortCount = 3 Then
+                If COMPortNr = 3 Then
                     Config.ComRadio3.Enabled = True
                     Config.ComRadio3.Checked = True
                 End If
-                If COMPortCount = 4 Then
+                If COMPortNr = 4 Then
                     Config.ComRadio4.Enabled = True
                     Config.ComRadio4.Checked = True
                 End If
-                If COMPortCount = 5 Then
+                If COMPortNr = 5 Then
                     Config.ComRadio5.Enabled = True
                     Config.ComRadio5.Checked = True
                 End If
-                If COMPortCount = 6 Then
+                If COMPortNr = 6 Then
                     Config.ComRadio6.Enabled = True
                     Config.ComRadio6.Checked = True
                 End If
-                If COMPortCount = 7 Then
+                If COMPortNr = 7 Then
                     Config.ComRadio7.Enabled = True
                     Config.ComRadio7.Checked = True
                 End If
-                If COMPortCount = 8 Then
+                If COMPortNr = 8 Then
                     Config.ComRadio8.Enabled = True
                     Config.ComRadio8.Checked = True
                 End If
             End If
-        Next COMPortCount
+        Next COMPortNr
 
         ' Locate the local computer by using GetHostName method. 
         Try
@@ -507,9 +507,9 @@ Partial Friend Class Console
             ' +InterfaceWebPort, so LocatieBuffer's second bound must reach at least 159 plus the
             ' largest of these.
             For Z = 9 To 159 Step 10
-                LocatieBuffer(V, Z + 5) = "0 Sec."
-                LocatieBuffer(V, Z + 6) = "17:00"
-                LocatieBuffer(V, Z + 7) = "08:00"
+                LocatieBuffer(V, Z + CFwdPos) = "0 Sec."
+                LocatieBuffer(V, Z + StartTijd) = "17:00"
+                LocatieBuffer(V, Z + Eindtijd) = "08:00"
                 LocatieBuffer(V, Z + InterfaceWebPort) = "80"
             Next Z
         Next V
@@ -668,13 +668,8 @@ PCAanmelden:
             Message(InterfaceWebPort) = 0
             Message(19) = 0
 
-            Dim Bytes(19) As Byte
-            ' This makes Bytes refer to the same array as Message. The 20-byte array from the
-            ' Dim is dropped.
-            Bytes = Message
-
             'Verstuur deze IP aan de aangegeven Server
-            Config.SendArray(Config.MainServerIP.Text, Convert.ToInt32(Config.MainServerPort.Text), Bytes)
+            Config.SendArray(Config.MainServerIP.Text, Convert.ToInt32(Config.MainServerPort.Text), Message)
         Catch ex As Exception
         End Try
     End Sub

@@ -15,17 +15,17 @@ Partial Class Console
 
         Dim GraphPath As New System.Drawing.Drawing2D.GraphicsPath
         Dim radius As Integer
-        Dim topLeftArc, bottomLeftArc As System.Drawing.Rectangle
+        Dim bottomLeftArc, bottomRightArc As System.Drawing.Rectangle
         radius = 80
-        topLeftArc = New Rectangle(0, Me.Height - radius, radius, radius)
-        bottomLeftArc = New Rectangle(Me.Width - radius + 1, Me.Height - radius, radius, radius)
+        bottomLeftArc = New Rectangle(0, Me.Height - radius, radius, radius)
+        bottomRightArc = New Rectangle(Me.Width - radius + 1, Me.Height - radius, radius, radius)
         GraphPath.AddArc(0, 0, radius, radius, 180, 90)
         GraphPath.AddArc(Me.Width - radius, 0, radius, radius, 270, 90)
         ' A bounding box of radius by radius gives corner arcs of radius 40. The band from y = 40
         ' to Height - 40 joins the top and bottom arcs.
         GraphPath.AddRectangle(New Rectangle(0, radius / 2, Me.Width, Me.Height - radius))
-        GraphPath.AddArc(topLeftArc, -360 + 90 + 1, 90)
-        GraphPath.AddArc(bottomLeftArc, 359, 90)
+        GraphPath.AddArc(bottomLeftArc, -360 + 90 + 1, 90)
+        GraphPath.AddArc(bottomRightArc, 359, 90)
         Me.BackColor = Color.Gray 'Or Color kiezen in ontwerpmodus.
         Dim OldRegion As Region = Me.Region
         Me.Region = New System.Drawing.Region(GraphPath)
@@ -323,7 +323,7 @@ Partial Class Console
 
     Private Sub TestConnections_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles TestConnections.DoWork
 
-        Dim MaxT As Integer = 10
+        Dim PostActiveColumn As Integer = 10
         Dim IOerror As Boolean
         Dim K As Integer
 
@@ -337,7 +337,7 @@ Partial Class Console
             For K = 0 To SetSubpostCount - 1
                 ' Each subpost K has a block of 10 columns: column 10 + K*10 enables it and 9 +
                 ' K*10 holds its name. For K = 2 these are columns 30 and 29.
-                If LocatieBuffer(I, MaxT + K * 10) = "True" And LocatieStatus(I, K) = False Then
+                If LocatieBuffer(I, PostActiveColumn + K * 10) = "True" And LocatieStatus(I, K) = False Then
                     IOerror = True
                     ErrorTabel = ErrorTabel & "INTERCOM NIET AANGEMELD" & vbNewLine & LocatieBuffer(I, 1) & vbNewLine & LocatieBuffer(I, 2) & vbNewLine & LocatieBuffer(I, 9 + K * 10) & vbNewLine & LocatieBuffer(I, 3) & "   " & LocatieBuffer(I, 4) & vbTab
                     ' IntStatChange is set only while the post is up and cleared when a loss is

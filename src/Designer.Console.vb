@@ -20,9 +20,9 @@ Partial Class Console
             ' this late-bound call, and the empty Catch lets it fall through to the normal steps.
             If Microsoft.VisualBasic.Left(sender.name, Post7) = "SPButPicture" Then
                 CurIP = SPConnBuffer(0)
-                CurTCP = CType(Val(SPConnBuffer(1)), Integer)
-                CurUDP = CType(Val(SPConnBuffer(2)), Integer)
-                CurPostAdress = CType(Val(SPConnBuffer(3)), Integer)
+                CurTCP = Val(SPConnBuffer(1))
+                CurUDP = Val(SPConnBuffer(2))
+                CurPostAdress = Val(SPConnBuffer(3))
                 GoTo DirectStart
             End If
         Catch ex As Exception
@@ -33,7 +33,7 @@ Partial Class Console
         ' DoEvents and WaitDoevents below pump messages, so the button stays disabled to keep a
         ' second click from re-entering this handler.
         Me.IconButton4.Enabled = False
-        Dim LocSelImage As Integer
+        Dim LocSelIndex As Integer
         If ConnFlag = False And Choosemode = "Standard" Then
             ' With a single location there is nothing to choose, so the handler leaves at once.
             If Config.DataGrid.RowCount = 1 Then         'When there is only one location
@@ -76,29 +76,29 @@ Partial Class Console
 
         If ConnFlag = False And Choosemode = "ChoosePost" Then
             ' The location index is taken before the grid collapses to a single title row.
-            LocSelImage = Me.DisplayGrid.CurrentRow.Index
+            LocSelIndex = Me.DisplayGrid.CurrentRow.Index
             Me.DisplayGrid.RowCount = 1
-            Me.DisplayGrid.Item(0, 0).Value = UCase(Config.DataGrid.Item("LocName", LocSelImage).Value) + vbNewLine + Config.DataGrid.Item("LocSubName", LocSelImage).Value
+            Me.DisplayGrid.Item(0, 0).Value = UCase(Config.DataGrid.Item("LocName", LocSelIndex).Value) + vbNewLine + Config.DataGrid.Item("LocSubName", LocSelIndex).Value
             Dim ItemCount As Integer = 1
             ' Each post has its own ten-column block in LocatieBuffer, and the flag sits at column
             ' 10 * PostIndex. Post 1 reads column 10 and post 3 reads column 30. The flag is
             ' compared as the string "True".
             For PostIndex As Integer = 1 To SetSubpostCount
                 'Locatie bestaat niet of is niet actief of is ingeconnect
-                If LocatieBuffer(LocSelImage, 9 + (10 * (PostIndex - 1)) + 1) <> "True" Or LocatieStatus(LocSelImage, PostIndex - 1) = False Then GoTo SkipClientCall
+                If LocatieBuffer(LocSelIndex, 9 + (10 * (PostIndex - 1)) + 1) <> "True" Or LocatieStatus(LocSelIndex, PostIndex - 1) = False Then GoTo SkipClientCall
 
-                If Config.DataGrid.Item("LocPost" & (PostIndex).ToString, LocSelImage).Value = "" Then GoTo SkipClientCall 'Geen post naam aanwezig
+                If Config.DataGrid.Item("LocPost" & (PostIndex).ToString, LocSelIndex).Value = "" Then GoTo SkipClientCall 'Geen post naam aanwezig
                 ' Row 0 keeps the location title, so post rows start at ItemCount 1.
                 Me.DisplayGrid.RowCount += 1
                 Me.DisplayGrid.Rows.Item(ItemCount).Cells(0).Style.ForeColor = Color.White
-                Me.DisplayGrid.Item(0, ItemCount).Value = Format(PostIndex, "00") + "  " + Config.DataGrid.Item("LocPost" & (PostIndex).ToString, LocSelImage).Value
+                Me.DisplayGrid.Item(0, ItemCount).Value = Format(PostIndex, "00") + "  " + Config.DataGrid.Item("LocPost" & (PostIndex).ToString, LocSelIndex).Value
                 ItemCount += 1
 SkipClientCall:
             Next PostIndex
 
-            CurIP = CStr(Config.DataGrid.Item("LocIP", LocSelImage).Value)
-            CurTCP = CType(Config.DataGrid.Item("LocTcpPort", LocSelImage).Value, Integer)
-            CurUDP = CType(Config.DataGrid.Item("LocUdpPort", LocSelImage).Value, Integer)
+            CurIP = CStr(Config.DataGrid.Item("LocIP", LocSelIndex).Value)
+            CurTCP = CType(Config.DataGrid.Item("LocTcpPort", LocSelIndex).Value, Integer)
+            CurUDP = CType(Config.DataGrid.Item("LocUdpPort", LocSelIndex).Value, Integer)
 
             If DisplayGrid.RowCount > 1 Then        'More then one post
                 DisplayGrid.CurrentCell = DisplayGrid.Item(0, 1)
@@ -122,7 +122,7 @@ SkipClientCall:
 
         ' More than one row means at least one post row exists beside the title row.
         If (ConnFlag = False) And (DisplayGrid.RowCount > 1) And Choosemode = "ReadyToConnect" Then
-            CurPostAdress = CType(Microsoft.VisualBasic.Left(DisplayGrid.Item(DisplayGrid.CurrentCell.ColumnIndex, DisplayGrid.CurrentCell.RowIndex).Value, 2), Integer)
+            CurPostAdress = Microsoft.VisualBasic.Left(DisplayGrid.Item(DisplayGrid.CurrentCell.ColumnIndex, DisplayGrid.CurrentCell.RowIndex).Value, 2)
 DirectStart:
             ' The shortcut path joins here. A location that is not found by IP and TCP port gives
             ' -1, and nothing is connected.
@@ -184,7 +184,7 @@ DirectStart:
 
             If ConnFlag = True Then
                 StartAudioServer()
-                StartAudioClient(CurIP, Convert.ToInt32(CurUDP))
+                StartAudioClient(CurIP, CurUDP)
             End If
 
             'Zorg er voor dat de editbuttons veranderen omdat men niets op volgende scherm kan editeren?
@@ -208,20 +208,19 @@ DirectStart:
         End If
 
         If (ConnFlag = False) And (Choosemode = "CallList") Then
-            Dim CurWachtrijBuffer As Object(,) = WachtrijBuffer
             ' A "ClientCall" entry in column 2 is a call handed over from another PC. Any other
             ' value is an intercom call that is connected directly.
-            If CurWachtrijBuffer(DisplayGrid.CurrentCellAddress.Y, 2) <> "ClientCall" Then
+            If WachtrijBuffer(DisplayGrid.CurrentCellAddress.Y, 2) <> "ClientCall" Then
                 'BCD of normale oproep
                 Dim CurIP As Object = WachtrijBuffer(DisplayGrid.CurrentCellAddress.Y, 0)
                 ' Columns 3, 4 and 5 hold the texts written to the log, and column 6 holds the
                 ' post number.
                 Dim CurPort As Object = WachtrijBuffer(DisplayGrid.CurrentCellAddress.Y, 2)
-                Dim CurName As Object = WachtrijBuffer(DisplayGrid.CurrentCellAddress.Y, 1)
+                Dim CurTcpPort As Object = WachtrijBuffer(DisplayGrid.CurrentCellAddress.Y, 1)
                 CurPostAdress = CType(WachtrijBuffer(DisplayGrid.CurrentCellAddress.Y, 6), Integer)
                 CurDisconIP = CType(WachtrijBuffer(DisplayGrid.CurrentCellAddress.Y, 3), String)
                 CurDisconPort = CType(WachtrijBuffer(DisplayGrid.CurrentCellAddress.Y, 4), String)
-                CurDisconPost = CType(CurPostAdress, String)
+                CurDisconPost = CurPostAdress
                 ' Column 15, when filled, holds four parts split on " » ": IP, TCP port, UDP port
                 ' and post. For example "ip » 5000 » 5001 » 4" connects on TCP 5000, starts audio
                 ' on UDP 5001 and ends with post 4.
@@ -257,7 +256,7 @@ DirectStart:
                     ' This is set only after SendRelays, so the relays above still got the post
                     ' from column 6. The camera request uses CurDisconPost, which was also taken
                     ' from column 6.
-                    CurPostAdress = CType(Val(SplitBuffer(3)), Integer)
+                    CurPostAdress = Val(SplitBuffer(3))
                 End If
 
                 LargeConsole.NewSPButton.Image = My.Resources.PlusSignOff
@@ -269,7 +268,7 @@ DirectStart:
                 LargeConsole.MoveSPButton.Image = My.Resources.MoveButtonOff
                 LargeConsole.MoveSPButton.Enabled = False
                 'Vraag hier de camera op als er een koppeling is met deze post
-                ShowCam(CurIP, CurName, CurDisconPost)
+                ShowCam(CurIP, CurTcpPort, CurDisconPost)
 
                 If ConnFlag = False Then
                     IconButton1.Image = My.Resources.Home

@@ -23,8 +23,7 @@ Partial Public Class LargeConsole
     End Function
     Public Shared Function ByteArrayToStr(ByVal dBytes() As Byte) As String
         Dim encoding As New UTF8Encoding()
-        Dim str As String = encoding.GetString(dBytes)
-        Return str
+        Return encoding.GetString(dBytes)
     End Function
 
     Function FindLocOnName(ByVal Name1 As String, ByVal name2 As String) As Integer
@@ -126,7 +125,7 @@ Partial Public Class LargeConsole
         Dim Data() As Byte = Nothing
         Dim Buffer() As String = Nothing
         Dim fBuf As String = ""
-        Dim [STring]() As String
+        Dim Fields() As String
         ' The arrays must have at least 4001 entries. Every intercom slot is reset before loading,
         ' and -1 marks a button without a station.
         For k As Integer = 0 To 4000
@@ -146,22 +145,22 @@ Partial Public Class LargeConsole
             ' With no records, the intercom count stays "0" and nothing is redrawn.
             If Buffer.Length < 2 Then Exit Sub
             Dim x As Integer
-            [STring] = Nothing
-            [STring] = Split(Buffer(1), "~")
+            Fields = Nothing
+            Fields = Split(Buffer(1), "~")
 
             ' Record 0 only sets SpeedButText(0) to the count. Buttons 1 to count also get their
             ' station and sub-unit fields.
-            For k As Integer = 0 To [STring](0)
-                [STring] = Split(Buffer(k + 1), "~")
-                SpeedButText(k) = [STring](0)
+            For k As Integer = 0 To Fields(0)
+                Fields = Split(Buffer(k + 1), "~")
+                SpeedButText(k) = Fields(0)
                 If k = 0 Then
 
                 Else
 
                     MakeButton(k)
 
-                    SPintercom(k, 0) = Val([STring](1))
-                    SPintercom(k, 1) = Val([STring](2))
+                    SPintercom(k, 0) = Val(Fields(1))
+                    SPintercom(k, 1) = Val(Fields(2))
 
                 End If
             Next
@@ -170,18 +169,18 @@ Partial Public Class LargeConsole
             ' keeps its previous value.
             Try
                 x = 0
-                [STring] = Split(Buffer(1), "~")
+                Fields = Split(Buffer(1), "~")
                 ' The client section starts right after the intercom records, at Buffer(count +
                 ' 2). Its first record (x = 0) is the client count and is skipped. In the example
                 ' above, k runs from 4 to 5.
-                For k As Integer = CInt([STring](0)) + 2 To Buffer.Length - 1
+                For k As Integer = CInt(Fields(0)) + 2 To Buffer.Length - 1
                     If x = 0 Then
                         x += 1
                     Else
-                        [STring] = Split(Buffer(k), "~")
-                        SpClientButText(x) = [STring](0)
+                        Fields = Split(Buffer(k), "~")
+                        SpClientButText(x) = Fields(0)
                         MakeButtonClient(x)
-                        SPClientLoc(x) = Val([STring](1))
+                        SPClientLoc(x) = Val(Fields(1))
                         x += 1
                     End If
 
@@ -210,22 +209,22 @@ Partial Public Class LargeConsole
 
 #Region "Events"
     Public Sub LargeConsole_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
-        Dim button As Integer = 80
+        Dim Diameter As Integer = 80
         Dim CornerRectangleTotal As New Drawing2D.GraphicsPath
-        Dim bounds As New Rectangle(0, Me.Height - button, button, button)
-        Dim bounds2 As New Rectangle(Me.Width - button + 1, Me.Height - button, button, button)
+        Dim BottomLeftBounds As New Rectangle(0, Me.Height - Diameter, Diameter, Diameter)
+        Dim BottomRightBounds As New Rectangle(Me.Width - Diameter + 1, Me.Height - Diameter, Diameter, Diameter)
         ' top left
-        CornerRectangleTotal.AddArc(0, 0, button, button, 180, 90)
+        CornerRectangleTotal.AddArc(0, 0, Diameter, Diameter, 180, 90)
         ' top right
-        CornerRectangleTotal.AddArc(Me.Width - button, 0, button, button, 270, 90)
+        CornerRectangleTotal.AddArc(Me.Width - Diameter, 0, Diameter, Diameter, 270, 90)
         ' The arcs have diameter 80, so the corner radius is 40. This rectangle fills the band
         ' between the top and bottom arcs. The region is rebuilt on every activation, so it
         ' follows the current size.
-        CornerRectangleTotal.AddRectangle(New Rectangle(0, button / 2, Me.Width, Me.Height - button))
+        CornerRectangleTotal.AddRectangle(New Rectangle(0, Diameter / 2, Me.Width, Me.Height - Diameter))
         ' bottom left
-        CornerRectangleTotal.AddArc(bounds, -269, 90)
+        CornerRectangleTotal.AddArc(BottomLeftBounds, -269, 90)
         ' bottom right
-        CornerRectangleTotal.AddArc(bounds2, 359, 90)
+        CornerRectangleTotal.AddArc(BottomRightBounds, 359, 90)
         Me.BackColor = Color.Gray
         Me.Region = New Region(CornerRectangleTotal)
         CornerRectangleTotal.Dispose()

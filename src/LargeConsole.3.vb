@@ -146,9 +146,7 @@ Partial Public Class LargeConsole
             SpTxt = SpeedButText(SPButPointer)
             SpLoc1 = SPintercom(SPButPointer, 0)
             SpLoc2 = SPintercom(SPButPointer, 1)
-            Dim Font As System.Drawing.Font
-            Font = New System.Drawing.Font("Microsoft Sans Serif", 10, System.Drawing.FontStyle.Regular)
-            SpeedEdit.SPButText.Font = Font
+            SpeedEdit.SPButText.Font = New System.Drawing.Font("Microsoft Sans Serif", 10, System.Drawing.FontStyle.Regular)
             SpeedEdit.SPButText.Text = SpeedButText(SPButPointer)
             SpeedEdit.Tag = Trim(Str(SPButPointer))
             SpeedEdit.ShowDialog()
@@ -168,9 +166,7 @@ Partial Public Class LargeConsole
             SpBut = SPClientButtons(SPButPointer)
             SpTxt = SpClientButText(SPButPointer)
             SpLoc = SPClientLoc(SPButPointer)
-            Dim Font As System.Drawing.Font
-            Font = New System.Drawing.Font("Microsoft Sans Serif", 10, System.Drawing.FontStyle.Regular)
-            CLSpeedEdit.SPButText.Font = Font
+            CLSpeedEdit.SPButText.Font = New System.Drawing.Font("Microsoft Sans Serif", 10, System.Drawing.FontStyle.Regular)
             CLSpeedEdit.SPButText.Text = SpClientButText(SPButPointer)
             CLSpeedEdit.Tag = Trim(Str(SPButPointer))
             CLSpeedEdit.ShowDialog()

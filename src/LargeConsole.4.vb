@@ -7,22 +7,22 @@ Partial Public Class LargeConsole
     ''' </summary>
     Public Sub DispPageInt(ByVal IsLast As Boolean)
         Dim Counter As Integer, ButtoNumber As Integer, LastLeft As Integer, LastTop As Integer
-        Dim PersonNr As Integer
+        Dim PageNr As Integer
         ' Nothing is redrawn while the speed-dial editor or the camera view is shown, and the page
         ' arrows keep their state.
         If SpeedEdit.Visible Or AxisScreen.Visible Then Exit Sub
         ' PagePointer holds the one-based page number. Non-numeric text makes this implicit
         ' conversion throw.
-        PersonNr = PagePointer.Text
+        PageNr = PagePointer.Text
         ' This is the one-based index just before the page's first button. For example, page 3
         ' gives 40, so slots 41 to 60 are filled.
-        ButtoNumber = (PersonNr - 1) * 20
+        ButtoNumber = (PageNr - 1) * 20
         LastLeft = SelectPicture.Left
         LastTop = SelectPicture.Top
         Dim MyFont As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
         Dim BlackBrush As New SolidBrush(Color.Black)
         Dim TransBrush As New SolidBrush(Color.White)
-        Dim CountLineCount As Integer = 0
+        Dim TextLeft As Integer = 0
         Dim StringPos As Integer = 0
         Dim MeasureSize As New Size(0, 0)
         Dim TextPosition As Integer = 1 'Text y positie in de factbutton.
@@ -50,7 +50,7 @@ Partial Public Class LargeConsole
             If ButtonNameArray.Length = 2 Then TextPosition = (MeasureSize.Height / 2) + 4
             If ButtonNameArray.Length = 1 Then TextPosition = MeasureSize.Height + 2
             Me.Controls("SPButPicture" & Trim(Str(Counter))).Refresh()
-            Dim MakeButton = System.Drawing.Graphics.FromImage(SpeedButtons(ButtoNumber + Counter))
+            Dim g = System.Drawing.Graphics.FromImage(SpeedButtons(ButtoNumber + Counter))
             ' ButtonNameArray(1) and (2) are read even for one- or two-line text. The index past
             ' the end throws, and the empty Catch stops text drawing for this button only. Lines
             ' already drawn stay, and the status dot below is still painted.
@@ -66,31 +66,31 @@ Partial Public Class LargeConsole
                     MeasureSize = TextRenderer.MeasureText(ButtonNameArray(0), MyFont)
                     ' Centres the line using 0.94 of the measured width. Example with a 110-pixel
                     ' button and an 80-pixel line: (110 - 75.2) / 2 = 17.4, stored as 17.
-                    CountLineCount = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
+                    TextLeft = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
                     ' Net shift after the +4 in DrawString: an initial A to Z is drawn at the
                     ' computed position, any first character coded above 90 (lower case included)
                     ' one pixel left of it, and digits or other low characters four pixels right.
                     ' Asc is reached only for non-empty lines because of the check above.
-                    If Asc(Strings.Left(ButtonNameArray(0), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(0), 1)) < 91 Then CountLineCount = CountLineCount - 4
-                    If Asc(Strings.Left(ButtonNameArray(0), 1)) > 90 Then CountLineCount = CountLineCount - 5
-                    MakeButton.DrawString(ButtonNameArray(0), MyFont, BlackBrush, CountLineCount + 4, TextPosition)
+                    If Asc(Strings.Left(ButtonNameArray(0), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(0), 1)) < 91 Then TextLeft = TextLeft - 4
+                    If Asc(Strings.Left(ButtonNameArray(0), 1)) > 90 Then TextLeft = TextLeft - 5
+                    g.DrawString(ButtonNameArray(0), MyFont, BlackBrush, TextLeft + 4, TextPosition)
                 End If
                 If ButtonNameArray(1) <> "" Then 'Line 2
                     ButtonNameArray(1) = FitGraphicText(ButtonNameArray(1), MyFont, 110)
                     MeasureSize = TextRenderer.MeasureText(ButtonNameArray(1), MyFont)
-                    CountLineCount = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
-                    If Asc(Strings.Left(ButtonNameArray(1), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(1), 1)) < 91 Then CountLineCount = CountLineCount - 4
-                    If Asc(Strings.Left(ButtonNameArray(1), 1)) > 90 Then CountLineCount = CountLineCount - 5
-                    MakeButton.DrawString(ButtonNameArray(1), MyFont, BlackBrush, CountLineCount + 4, TextPosition + MeasureSize.Height)
+                    TextLeft = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
+                    If Asc(Strings.Left(ButtonNameArray(1), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(1), 1)) < 91 Then TextLeft = TextLeft - 4
+                    If Asc(Strings.Left(ButtonNameArray(1), 1)) > 90 Then TextLeft = TextLeft - 5
+                    g.DrawString(ButtonNameArray(1), MyFont, BlackBrush, TextLeft + 4, TextPosition + MeasureSize.Height)
                 End If
                 If ButtonNameArray(2) <> "" Then 'Line 3
                     ButtonNameArray(2) = FitGraphicText(ButtonNameArray(2), MyFont, 110)
                     MeasureSize = TextRenderer.MeasureText(ButtonNameArray(2), MyFont)
 
-                    CountLineCount = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)   ' Berekenen beginpositie
-                    If Asc(Strings.Left(ButtonNameArray(2), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(2), 1)) < 91 Then CountLineCount = CountLineCount - 4
-                    If Asc(Strings.Left(ButtonNameArray(2), 1)) > 90 Then CountLineCount = CountLineCount - 5
-                    MakeButton.DrawString(ButtonNameArray(2), MyFont, BlackBrush, CountLineCount + 4, TextPosition + (MeasureSize.Height * 2))
+                    TextLeft = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)   ' Berekenen beginpositie
+                    If Asc(Strings.Left(ButtonNameArray(2), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(2), 1)) < 91 Then TextLeft = TextLeft - 4
+                    If Asc(Strings.Left(ButtonNameArray(2), 1)) > 90 Then TextLeft = TextLeft - 5
+                    g.DrawString(ButtonNameArray(2), MyFont, BlackBrush, TextLeft + 4, TextPosition + (MeasureSize.Height * 2))
                 End If
             Catch
             End Try
@@ -106,17 +106,17 @@ Partial Public Class LargeConsole
                     Next CounterStatus
                     If BusyCount = 0 Then
                         ' The dot sits in the top-right corner, x 88 to 98 and y 2 to 12.
-                        MakeButton.FillEllipse(Brushes.LimeGreen, 88, 2, 10, 10)
+                        g.FillEllipse(Brushes.LimeGreen, 88, 2, 10, 10)
                     Else
-                        MakeButton.FillEllipse(Brushes.Orange, 88, 2, 10, 10)
+                        g.FillEllipse(Brushes.Orange, 88, 2, 10, 10)
                     End If
                 Else
-                    MakeButton.FillEllipse(Brushes.Red, 88, 2, 10, 10)
+                    g.FillEllipse(Brushes.Red, 88, 2, 10, 10)
                 End If
             Else
-                MakeButton.FillEllipse(Brushes.Blue, 88, 2, 10, 10)
+                g.FillEllipse(Brushes.Blue, 88, 2, 10, 10)
             End If
-            MakeButton.Dispose()
+            g.Dispose()
             ' The selection frame follows each shown button, 3 pixels up and left of it. After the
             ' loop it rests on the last one.
             SelectPicture.Left = Me.Controls("SPButPicture" & Trim(Str(Counter))).Left - 3
@@ -158,7 +158,7 @@ Partial Public Class LargeConsole
         Dim MyFont As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
         Dim BlackBrush As New SolidBrush(Color.Black)
         Dim TransBrush As New SolidBrush(Color.White)
-        Dim CountLineCount As Integer = 0
+        Dim TextLeft As Integer = 0
         Dim StringPos As Integer = 0
         Dim MeasureSize As New Size(0, 0)
         Dim TextPosition As Integer = 1 'Text y positie in de factbutton.
@@ -173,7 +173,7 @@ Partial Public Class LargeConsole
         ButtoNumber = ButtonNr Mod 20
         If ButtoNumber = 0 Then ButtoNumber = 20
 
-        Dim MakeButton = System.Drawing.Graphics.FromImage(SPClientButtons(ButtonNr))
+        Dim g = System.Drawing.Graphics.FromImage(SPClientButtons(ButtonNr))
         Try
             If ButtonNameArray(0) <> "" Then 'Line 1
                 If TextPosition = 0 Then
@@ -188,32 +188,32 @@ Partial Public Class LargeConsole
                     End If
                 End If
                 MeasureSize = TextRenderer.MeasureText(ButtonNameArray(0), MyFont)
-                CountLineCount = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
-                If Asc(Strings.Left(ButtonNameArray(0), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(0), 1)) < 91 Then CountLineCount = CountLineCount - 4
-                If Asc(Strings.Left(ButtonNameArray(0), 1)) > 90 Then CountLineCount = CountLineCount - 5
-                MakeButton.DrawString(ButtonNameArray(0), MyFont, BlackBrush, CountLineCount + 4, TextPosition)
+                TextLeft = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
+                If Asc(Strings.Left(ButtonNameArray(0), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(0), 1)) < 91 Then TextLeft = TextLeft - 4
+                If Asc(Strings.Left(ButtonNameArray(0), 1)) > 90 Then TextLeft = TextLeft - 5
+                g.DrawString(ButtonNameArray(0), MyFont, BlackBrush, TextLeft + 4, TextPosition)
             End If
             If ButtonNameArray(1) <> "" Then 'Line 2
                 ButtonNameArray(1) = FitGraphicText(ButtonNameArray(1), MyFont, 110)
                 MeasureSize = TextRenderer.MeasureText(ButtonNameArray(1), MyFont)
-                CountLineCount = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
-                If Asc(Strings.Left(ButtonNameArray(1), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(1), 1)) < 91 Then CountLineCount = CountLineCount - 4
-                If Asc(Strings.Left(ButtonNameArray(1), 1)) > 90 Then CountLineCount = CountLineCount - 5
-                MakeButton.DrawString(ButtonNameArray(1), MyFont, BlackBrush, CountLineCount + 4, TextPosition + MeasureSize.Height)
+                TextLeft = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
+                If Asc(Strings.Left(ButtonNameArray(1), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(1), 1)) < 91 Then TextLeft = TextLeft - 4
+                If Asc(Strings.Left(ButtonNameArray(1), 1)) > 90 Then TextLeft = TextLeft - 5
+                g.DrawString(ButtonNameArray(1), MyFont, BlackBrush, TextLeft + 4, TextPosition + MeasureSize.Height)
             End If
             If ButtonNameArray(2) <> "" Then 'Line 3
                 ButtonNameArray(2) = FitGraphicText(ButtonNameArray(2), MyFont, 110)
                 MeasureSize = TextRenderer.MeasureText(ButtonNameArray(2), MyFont)
 
-                CountLineCount = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)   ' Berekenen beginpositie
-                If Asc(Strings.Left(ButtonNameArray(2), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(2), 1)) < 91 Then CountLineCount = CountLineCount - 4
-                If Asc(Strings.Left(ButtonNameArray(2), 1)) > 90 Then CountLineCount = CountLineCount - 5
-                MakeButton.DrawString(ButtonNameArray(2), MyFont, BlackBrush, CountLineCount + 4, TextPosition + (MeasureSize.Height * 2))
+                TextLeft = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)   ' Berekenen beginpositie
+                If Asc(Strings.Left(ButtonNameArray(2), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(2), 1)) < 91 Then TextLeft = TextLeft - 4
+                If Asc(Strings.Left(ButtonNameArray(2), 1)) > 90 Then TextLeft = TextLeft - 5
+                g.DrawString(ButtonNameArray(2), MyFont, BlackBrush, TextLeft + 4, TextPosition + (MeasureSize.Height * 2))
             End If
 
         Catch
         End Try
-        MakeButton.Dispose() : MyFont.Dispose() : BlackBrush.Dispose() : TransBrush.Dispose()
+        g.Dispose() : MyFont.Dispose() : BlackBrush.Dispose() : TransBrush.Dispose()
     End Sub
     ''' <summary>
     ''' Pages like DispPageInt, but over SpClientButText and SPClientButtons. The status dot comes
@@ -221,16 +221,16 @@ Partial Public Class LargeConsole
     ''' </summary>
     Public Sub DispPageClient(ByVal IsLast As Boolean)
         Dim Counter As Integer, ButtoNumber As Integer, LastLeft As Integer, LastTop As Integer
-        Dim PersonNr As Integer
+        Dim PageNr As Integer
         If SpeedEdit.Visible Or AxisScreen.Visible Then Exit Sub
-        PersonNr = PagePointer.Text
-        ButtoNumber = (PersonNr - 1) * 20
+        PageNr = PagePointer.Text
+        ButtoNumber = (PageNr - 1) * 20
         LastLeft = SelectPicture.Left
         LastTop = SelectPicture.Top
         Dim MyFont As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
         Dim BlackBrush As New SolidBrush(Color.Black)
         Dim TransBrush As New SolidBrush(Color.White)
-        Dim CountLineCount As Integer = 0
+        Dim TextLeft As Integer = 0
         Dim StringPos As Integer = 0
         Dim MeasureSize As New Size(0, 0)
         Dim TextPosition As Integer = 1 'Text y positie in de factbutton.
@@ -249,7 +249,7 @@ Partial Public Class LargeConsole
             If ButtonNameArray.Length = 2 Then TextPosition = (MeasureSize.Height / 2) + 4
             If ButtonNameArray.Length = 1 Then TextPosition = MeasureSize.Height + 2
             Me.Controls("SPButPicture" & Trim(Str(Counter))).Refresh()
-            Dim MakeButton = System.Drawing.Graphics.FromImage(SPClientButtons(ButtoNumber + Counter))
+            Dim g = System.Drawing.Graphics.FromImage(SPClientButtons(ButtoNumber + Counter))
             Try
                 If ButtonNameArray(0) <> "" Then
                     If TextPosition = 2 Then
@@ -264,27 +264,27 @@ Partial Public Class LargeConsole
                         End If
                     End If
                     MeasureSize = TextRenderer.MeasureText(ButtonNameArray(0), MyFont)
-                    CountLineCount = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
-                    If Asc(Strings.Left(ButtonNameArray(0), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(0), 1)) < 91 Then CountLineCount = CountLineCount - 4
-                    If Asc(Strings.Left(ButtonNameArray(0), 1)) > 90 Then CountLineCount = CountLineCount - 5
-                    MakeButton.DrawString(ButtonNameArray(0), MyFont, BlackBrush, CountLineCount + 4, TextPosition)
+                    TextLeft = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
+                    If Asc(Strings.Left(ButtonNameArray(0), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(0), 1)) < 91 Then TextLeft = TextLeft - 4
+                    If Asc(Strings.Left(ButtonNameArray(0), 1)) > 90 Then TextLeft = TextLeft - 5
+                    g.DrawString(ButtonNameArray(0), MyFont, BlackBrush, TextLeft + 4, TextPosition)
                 End If
                 If ButtonNameArray(1) <> "" Then 'Line 2
                     ButtonNameArray(1) = FitGraphicText(ButtonNameArray(1), MyFont, 110)
                     MeasureSize = TextRenderer.MeasureText(ButtonNameArray(1), MyFont)
-                    CountLineCount = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
-                    If Asc(Strings.Left(ButtonNameArray(1), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(1), 1)) < 91 Then CountLineCount = CountLineCount - 4
-                    If Asc(Strings.Left(ButtonNameArray(1), 1)) > 90 Then CountLineCount = CountLineCount - 5
-                    MakeButton.DrawString(ButtonNameArray(1), MyFont, BlackBrush, CountLineCount + 4, TextPosition + MeasureSize.Height)
+                    TextLeft = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)     ' Berekenen beginpositie
+                    If Asc(Strings.Left(ButtonNameArray(1), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(1), 1)) < 91 Then TextLeft = TextLeft - 4
+                    If Asc(Strings.Left(ButtonNameArray(1), 1)) > 90 Then TextLeft = TextLeft - 5
+                    g.DrawString(ButtonNameArray(1), MyFont, BlackBrush, TextLeft + 4, TextPosition + MeasureSize.Height)
                 End If
                 If ButtonNameArray(2) <> "" Then 'Line 3
                     ButtonNameArray(2) = FitGraphicText(ButtonNameArray(2), MyFont, 110)
                     MeasureSize = TextRenderer.MeasureText(ButtonNameArray(2), MyFont)
 
-                    CountLineCount = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)   ' Berekenen beginpositie
-                    If Asc(Strings.Left(ButtonNameArray(2), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(2), 1)) < 91 Then CountLineCount = CountLineCount - 4
-                    If Asc(Strings.Left(ButtonNameArray(2), 1)) > 90 Then CountLineCount = CountLineCount - 5
-                    MakeButton.DrawString(ButtonNameArray(2), MyFont, BlackBrush, CountLineCount + 4, TextPosition + (MeasureSize.Height * 2))
+                    TextLeft = ((SPButPicture1.Width - (MeasureSize.Width * 0.94)) / 2)   ' Berekenen beginpositie
+                    If Asc(Strings.Left(ButtonNameArray(2), 1)) > 64 And Asc(Strings.Left(ButtonNameArray(2), 1)) < 91 Then TextLeft = TextLeft - 4
+                    If Asc(Strings.Left(ButtonNameArray(2), 1)) > 90 Then TextLeft = TextLeft - 5
+                    g.DrawString(ButtonNameArray(2), MyFont, BlackBrush, TextLeft + 4, TextPosition + (MeasureSize.Height * 2))
                 End If
             Catch
             End Try
@@ -293,19 +293,19 @@ Partial Public Class LargeConsole
                 ' or green with a blue dot below it at y 12. Any other value leaves no dot,
                 ' including non-numeric text, which Val reads as 0. SPClientLoc -1 leaves no dot
                 ' either.
-                If Val(Config.PCConfig("StatusNr", SPClientLoc(ButtoNumber + Counter)).Value) = 1 Then MakeButton.FillEllipse(Brushes.Red, 88, 2, 10, 10)
-                If Val(Config.PCConfig("StatusNr", SPClientLoc(ButtoNumber + Counter)).Value) = 2 Then MakeButton.FillEllipse(Brushes.Orange, 88, 2, 10, 10)
-                If Val(Config.PCConfig("StatusNr", SPClientLoc(ButtoNumber + Counter)).Value) = 3 Then MakeButton.FillEllipse(Brushes.LimeGreen, 88, 2, 10, 10)
+                If Val(Config.PCConfig("StatusNr", SPClientLoc(ButtoNumber + Counter)).Value) = 1 Then g.FillEllipse(Brushes.Red, 88, 2, 10, 10)
+                If Val(Config.PCConfig("StatusNr", SPClientLoc(ButtoNumber + Counter)).Value) = 2 Then g.FillEllipse(Brushes.Orange, 88, 2, 10, 10)
+                If Val(Config.PCConfig("StatusNr", SPClientLoc(ButtoNumber + Counter)).Value) = 3 Then g.FillEllipse(Brushes.LimeGreen, 88, 2, 10, 10)
                 If Val(Config.PCConfig("StatusNr", SPClientLoc(ButtoNumber + Counter)).Value) = 4 Then
-                    MakeButton.FillEllipse(Brushes.Orange, 88, 2, 10, 10)
-                    MakeButton.FillEllipse(Brushes.Blue, 88, 12, 10, 10)
+                    g.FillEllipse(Brushes.Orange, 88, 2, 10, 10)
+                    g.FillEllipse(Brushes.Blue, 88, 12, 10, 10)
                 End If
                 If Val(Config.PCConfig("StatusNr", SPClientLoc(ButtoNumber + Counter)).Value) = 5 Then
-                    MakeButton.FillEllipse(Brushes.LimeGreen, 88, 2, 10, 10)
-                    MakeButton.FillEllipse(Brushes.Blue, 88, 12, 10, 10)
+                    g.FillEllipse(Brushes.LimeGreen, 88, 2, 10, 10)
+                    g.FillEllipse(Brushes.Blue, 88, 12, 10, 10)
                 End If
             End If
-            MakeButton.Dispose()
+            g.Dispose()
             SelectPicture.Left = Me.Controls("SPButPicture" & Trim(Str(Counter))).Left - 3
             SelectPicture.Top = Me.Controls("SPButPicture" & Trim(Str(Counter))).Top - 3
             Me.Controls("SPButPicture" & Trim(Str(Counter))).Visible = True

@@ -6,7 +6,7 @@ Partial Public Class LargeConsole
         SPButPicture6.MouseDown, SPButPicture7.MouseDown, SPButPicture8.MouseDown, SPButPicture9.MouseDown, SPButPicture10.MouseDown, _
         SPButPicture11.MouseDown, SPButPicture12.MouseDown, SPButPicture13.MouseDown, SPButPicture14.MouseDown, SPButPicture15.MouseDown, _
         SPButPicture16.MouseDown, SPButPicture17.MouseDown, SPButPicture18.MouseDown, SPButPicture19.MouseDown, SPButPicture20.MouseDown
-        Dim i, j, k As Integer
+        Dim BusyCount, j, LocNr As Integer
         '//Beep
         Config.VolumeControl.SetPlayVolume(VCProX.vcPlayDest.vcPlayDestWave, Config.Keybeep.Value)
         ' The beep plays to completion so the volume is restored only after it ends.
@@ -36,29 +36,29 @@ Partial Public Class LargeConsole
                     ' A value of -1 in either column marks an empty slot.
                     If SPintercom(SPButPointer, 0) = -1 Or SPintercom(SPButPointer, 1) = -1 Then Exit Sub
 
-                    i = 0
+                    BusyCount = 0
                     ' This counts busy flags 0..16 for the station. The call goes out only when
                     ' none are set and the sub-location status is true.
                     For j = 0 To 16
-                        If StatusBusy(SPintercom(SPButPointer, 0), j) = True Then i = i + 1
+                        If StatusBusy(SPintercom(SPButPointer, 0), j) = True Then BusyCount = BusyCount + 1
                     Next
                     ' Column 1 is 1-based, hence the -1.
-                    If Not (LocatieStatus(SPintercom(SPButPointer, 0), SPintercom(SPButPointer, 1) - 1) And i = 0) Then Exit Sub
+                    If Not (LocatieStatus(SPintercom(SPButPointer, 0), SPintercom(SPButPointer, 1) - 1) And BusyCount = 0) Then Exit Sub
 
                     j = SPButPointer
                     If SPintercom(j, 0) = -1 Or SPintercom(j, 1) = -1 Then Exit Sub
-                    k = SPintercom(j, 0)
-                    SPConnBuffer(0) = Config.DataGrid("LocIP", k).Value
-                    SPConnBuffer(1) = Config.DataGrid("LocTcpPort", k).Value
-                    SPConnBuffer(2) = Config.DataGrid("LocUdpPort", k).Value
+                    LocNr = SPintercom(j, 0)
+                    SPConnBuffer(0) = Config.DataGrid("LocIP", LocNr).Value
+                    SPConnBuffer(1) = Config.DataGrid("LocTcpPort", LocNr).Value
+                    SPConnBuffer(2) = Config.DataGrid("LocUdpPort", LocNr).Value
                     SPConnBuffer(3) = Trim(Str(SPintercom(j, 1)))
                     '//Update display
                     Console.DisplayGrid.RowCount = 0
                     Console.DisplayGrid.RowCount = 20
                     Console.DisplayGrid.Visible = True
-                    Console.DisplayGrid.Item(0, 0).Value = Config.DataGrid("LocName", k).Value + vbCrLf + Config.DataGrid("LocSubName", k).Value
+                    Console.DisplayGrid.Item(0, 0).Value = Config.DataGrid("LocName", LocNr).Value + vbCrLf + Config.DataGrid("LocSubName", LocNr).Value
                     ' Sub-location n is shown from grid column n+8, so 1 reads column 9.
-                    Console.DisplayGrid.Item(0, 1).Value = Config.DataGrid(SPintercom(j, 1) + 8, k).Value
+                    Console.DisplayGrid.Item(0, 1).Value = Config.DataGrid(SPintercom(j, 1) + 8, LocNr).Value
                     Console.IconButton4_Click(sender, Nothing)
 
                 Else

@@ -14,8 +14,8 @@ Public Class BusyScreen
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
-            Dim pt2 As New Point
-            Dim p1 As Point
+            Dim CursorPos As New Point
+            Dim ClientPos As Point
             TopMost = True
             If (Login.Visible = True) And (Login.Focused = False) Then
                 Login.Focus()
@@ -27,13 +27,13 @@ Public Class BusyScreen
                 Timer1.Enabled = False
                 Exit Try
             End If
-            p1 = Me.PointToClient(Cursor.Position)
-            If (Cursor.Position) = Me.PointToScreen(p1) Then
-                pt2 = Cursor.Position
+            ClientPos = Me.PointToClient(Cursor.Position)
+            If (Cursor.Position) = Me.PointToScreen(ClientPos) Then
+                CursorPos = Cursor.Position
                 ' The offset keeps the form beside the pointer; a cursor at (200, 150) places it
                 ' at (210, 160).
-                Me.Left = pt2.X + 10
-                Me.Top = pt2.Y + 10
+                Me.Left = CursorPos.X + 10
+                Me.Top = CursorPos.Y + 10
             End If
         Catch ex As Exception
 

@@ -231,8 +231,8 @@ Public Class PopUpConsole
             Config.SendInputAlarm(Me.AlarmGrid.CurrentRow.Index)
             ' The cell text must have at least two lines, because the second one is what gets
             ' logged.
-            Dim string1() As String = Split(Me.AlarmGrid.Item(0, Me.AlarmGrid.CurrentRow.Index).Value, vbNewLine)
-            Config.AddLog("Alarm opgevolgd", string1(1))
+            Dim AlarmLines() As String = Split(Me.AlarmGrid.Item(0, Me.AlarmGrid.CurrentRow.Index).Value, vbNewLine)
+            Config.AddLog("Alarm opgevolgd", AlarmLines(1))
             Dim nonfriendly As Boolean = False
             For i = 0 To Me.AlarmGrid.RowCount - 1
                 If Me.AlarmGrid.Item(2, i).Value = False Then
@@ -264,8 +264,8 @@ Public Class PopUpConsole
                 temp = "00-00-00" + Mid(temp, 9)
                 Me.AlarmGrid.Item(0, Me.AlarmGrid.CurrentRow.Index).Value = temp
                 Me.AlarmGrid_RowEnter(sender, New System.Windows.Forms.DataGridViewCellEventArgs(0, Me.AlarmGrid.CurrentCell.RowIndex))
-                Dim string1() As String = Split(Me.AlarmGrid.Item(0, Me.AlarmGrid.CurrentRow.Index).Value, vbNewLine)
-                Config.AddLog("Alarm verwijderd", string1(1))
+                Dim AlarmLines() As String = Split(Me.AlarmGrid.Item(0, Me.AlarmGrid.CurrentRow.Index).Value, vbNewLine)
+                Config.AddLog("Alarm verwijderd", AlarmLines(1))
                 ' Logged first: SendInputAlarm takes the removed row out of the grid.
                 Config.SendInputAlarm(Me.AlarmGrid.CurrentRow.Index)
 

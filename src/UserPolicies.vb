@@ -48,13 +48,13 @@ Public Class UserPolicies
     End Sub
 
     Private Sub Radio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioAdmin.CheckedChanged, RadioManager.CheckedChanged, RadioUser.CheckedChanged
-        Dim Boon, c As Integer, x As Integer
-        Boon = 0
+        Dim RoleBit, c As Integer, x As Integer
+        RoleBit = 0
         StartUpFlag = True
         If RadioAdmin.Checked = True Then
             For x = 0 To PolicyGrid.RowCount - 1
-                Boon = CLng(Val(UserArrays(x, 1))) And 1
-                If Boon = 1 Then
+                RoleBit = CLng(Val(UserArrays(x, 1))) And 1
+                If RoleBit = 1 Then
                     PolicyGrid("Active", x).Value = True
                 Else
                     PolicyGrid("Active", x).Value = False
@@ -63,8 +63,8 @@ Public Class UserPolicies
         End If
         If RadioManager.Checked = True Then
             For x = 0 To PolicyGrid.RowCount - 1
-                Boon = CLng(Val(UserArrays(x, 1))) And 2
-                If Boon = 2 Then
+                RoleBit = CLng(Val(UserArrays(x, 1))) And 2
+                If RoleBit = 2 Then
                     PolicyGrid("Active", x).Value = True
                 Else
                     PolicyGrid("Active", x).Value = False
@@ -74,8 +74,8 @@ Public Class UserPolicies
         If RadioUser.Checked = True Then
             For x = 0 To PolicyGrid.RowCount - 1
                 c = Val(UserArrays(x, 1))
-                Boon = CLng(Val(UserArrays(x, 1))) And 4
-                If Boon = 4 Then
+                RoleBit = CLng(Val(UserArrays(x, 1))) And 4
+                If RoleBit = 4 Then
                     PolicyGrid("Active", x).Value = True
                 Else
                     PolicyGrid("Active", x).Value = False

@@ -78,7 +78,7 @@ Partial Class Console
         'SecondTimer
         '
         Me.SecondTimer.Enabled = True
-        Me.SecondTimer.Interval = ConnectTimeout
+        Me.SecondTimer.Interval = 1000
         '
         'IconList
         '
@@ -103,7 +103,7 @@ Partial Class Console
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         DataGridViewCellStyle1.ForeColor = System.Drawing.Color.White
-        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(AanmeldenPC, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.White
         DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DisplayGrid.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
@@ -114,7 +114,7 @@ Partial Class Console
         DataGridViewCellStyle3.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         DataGridViewCellStyle3.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         DataGridViewCellStyle3.ForeColor = System.Drawing.Color.White
-        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(AanmeldenPC, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         DataGridViewCellStyle3.SelectionForeColor = System.Drawing.Color.Black
         DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DisplayGrid.DefaultCellStyle = DataGridViewCellStyle3
@@ -136,13 +136,13 @@ Partial Class Console
         Me.DisplayGrid.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         DataGridViewCellStyle5.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         DataGridViewCellStyle5.ForeColor = System.Drawing.Color.White
-        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(AanmeldenPC, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        DataGridViewCellStyle5.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         DataGridViewCellStyle5.SelectionForeColor = System.Drawing.Color.Black
         DataGridViewCellStyle5.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DisplayGrid.RowsDefaultCellStyle = DataGridViewCellStyle5
         Me.DisplayGrid.RowTemplate.DefaultCellStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
         Me.DisplayGrid.RowTemplate.DefaultCellStyle.ForeColor = System.Drawing.Color.White
-        Me.DisplayGrid.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(AanmeldenPC, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.DisplayGrid.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.DisplayGrid.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.Color.Black
         Me.DisplayGrid.RowTemplate.Height = 15
         Me.DisplayGrid.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
@@ -201,7 +201,7 @@ Partial Class Console
         'KlokTimer
         '
         Me.KlokTimer.Enabled = True
-        Me.KlokTimer.Interval = ConnectTimeout
+        Me.KlokTimer.Interval = 1000
         '
         'AlarmToneTimer
         '
@@ -288,7 +288,7 @@ Partial Class Console
         Me.WarningButton.Name = "WarningButton"
         Me.WarningButton.Size = New System.Drawing.Size(32, 32)
         Me.WarningButton.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.WarningButton.TabIndex = Post7
+        Me.WarningButton.TabIndex = 12
         Me.WarningButton.TabStop = False
         '
         'CallerButton
@@ -326,7 +326,7 @@ Partial Class Console
         '
         Me.IconButton1.BackColor = System.Drawing.Color.Blue
         Me.IconButton1.Enabled = False
-        Me.IconButton1.Location = New System.Drawing.Point(Post2, 334)
+        Me.IconButton1.Location = New System.Drawing.Point(28, 334)
         Me.IconButton1.Name = "IconButton1"
         Me.IconButton1.Size = New System.Drawing.Size(40, 40)
         Me.IconButton1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
@@ -392,7 +392,7 @@ Partial Class Console
         Me.Device.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.Device.Location = New System.Drawing.Point(-1, 0)
         Me.Device.Name = "Device"
-        Me.Device.Size = New System.Drawing.Size(IORelayMasker, 457)
+        Me.Device.Size = New System.Drawing.Size(235, 457)
         Me.Device.TabIndex = 0
         Me.Device.TabStop = False
         Me.Device.WaitOnLoad = True

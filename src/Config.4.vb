@@ -34,7 +34,7 @@ Partial Class Config
     ''' <summary>
     ''' Writes a frame to the interface over IPAMClient, built as the talk frames are: byte 10
     ''' DataLine, 11 the post, 12 the key (1 connect, 2 disconnect, 5 door open down, 6 door open
-    ''' up), 13 AanmeldenPC in duplex, 8 and 9 the audio port. False when it could not be written.
+    ''' up), 13 255 in duplex, 8 and 9 the audio port. False when it could not be written.
     ''' </summary>
     Public Function SendToInterface(ByVal Post As Integer, ByVal Key As Byte) As Boolean
         Dim Frame As Byte() = {&HCD, 0, 0, 0, 0, 0, 0, 0, PCAudPrtLow, PCAudPrtHigh, 251, Post, Key, 0, 0, 0, 0, 0, 0, 0}

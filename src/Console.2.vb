@@ -142,7 +142,7 @@ Partial Class Console
         ElseIf (Config.AudioCodec.SelectedIndex = 4) Then
             Return 49 '0x31 GSM 06.10
         ElseIf (Config.AudioCodec.SelectedIndex = 5) Then
-            Return Post5
+            Return 85 '0x55 MPEG Layer-3
         End If
     End Function
 

@@ -65,9 +65,9 @@ Partial Class Console
         Dim save() As String = Split(Config.lblStatus.Text, vbCrLf)
         ' Keeps the status label to a rolling window: with more than 28 lines only the last 29
         ' pieces survive. For example, 40 pieces keep indices 11 to 39, and then msg is appended.
-        If save.Length > Post2 Then
+        If save.Length > 28 Then
             Config.lblStatus.Text = ""
-            For x As Integer = (save.Length - (Post2 + 1)) To (save.Length - 1)
+            For x As Integer = (save.Length - 29) To (save.Length - 1)
                 Config.lblStatus.Text &= save(x)
                 If x < save.Length - 1 Then
                     Config.lblStatus.Text &= vbCrLf
@@ -102,7 +102,7 @@ Partial Class Console
         If Not data Is Nothing Then
             ' Each queued entry is the sender IP, then three Chr(255) markers, then the payload,
             ' so a reader can split the IP from the data.
-            StringQueue.Enqueue(SourceIP & Chr(AanmeldenPC) & Chr(AanmeldenPC) & Chr(AanmeldenPC) & data.ToString())
+            StringQueue.Enqueue(SourceIP & Chr(255) & Chr(255) & Chr(255) & data.ToString())
 
             ' echo back the received data
             client.WriteAsync(data.Buffer, data.Offset, data.Count, New TcpAsyncCallback(AddressOf client_WriteAsyncCompleted), Nothing)
@@ -190,7 +190,7 @@ Partial Class Console
             FullCommand = ""
             ' A leading Chr(255) marks a device reply. The second character is the command code,
             ' and characters 2 to 6 are dropped from the text.
-            If Strings.Left(TekstBuffer, 1) = Chr(AanmeldenPC) Then
+            If Strings.Left(TekstBuffer, 1) = Chr(255) Then
 
                 stat = Asc(Mid(TekstBuffer, 2, 1))
 

@@ -16,9 +16,9 @@ Partial Class Console
     Inherits System.Windows.Forms.Form
 
     Public Sub IconButton4_MouseDown(sender As Object, e As MouseEventArgs) Handles IconButton4.MouseDown
-        ' The upper bound Post7 + 7 = 19 gives indices 0 to 19, the same 20 bytes as the literal
-        ' assigned below.
-        Dim Frame(Post7 + 7) As Byte, i As Integer
+        ' The upper bound 19 gives indices 0 to 19, the same 20 bytes as the literal assigned
+        ' below.
+        Dim Frame(19) As Byte, i As Integer
         If ConnFlag Then
             DownKey4 = True
             Talk = True
@@ -44,12 +44,12 @@ Partial Class Console
                 End If
                 If ClientvsClientConnected = False Then
                     ' The frame is 20 bytes: byte 10 is DataLine (251), 11 is the post address, 12
-                    ' is 3 for key down or 4 for key up, 13 is AanmeldenPC (255) only in duplex,
+                    ' is 3 for key down or 4 for key up, 13 is 255 only in duplex,
                     ' and 8 and 9 carry PCAudPrtLow and PCAudPrtHigh.
                     Frame = {&HCD, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
                     Frame(11) = CurPostAdress
                     Frame(12) = 3 'KeyDown
-                    If Duplex = True Then Frame(13) = AanmeldenPC
+                    If Duplex = True Then Frame(13) = 255
                     Frame(8) = PCAudPrtLow
                     Frame(9) = PCAudPrtHigh
                     Try
@@ -99,7 +99,7 @@ Partial Class Console
     End Sub
 
     Public Sub IconButton4_MouseUp(sender As Object, e As MouseEventArgs) Handles IconButton4.MouseUp
-        Dim Frame(Post7 + 7) As Byte
+        Dim Frame(19) As Byte
         If ConnFlag Then
             ' A MouseUp that arrives while DownKey4 is still True is ignored here. LastIconButton4
             ' makes sure only one key-up follows each recorded press.
@@ -109,7 +109,7 @@ Partial Class Console
                     Frame = {&HCD, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
                     Frame(11) = CurPostAdress
                     Frame(12) = 4 'KeyUp
-                    If Duplex = True Then Frame(13) = AanmeldenPC
+                    If Duplex = True Then Frame(13) = 255
                     Frame(8) = PCAudPrtLow
                     Frame(9) = PCAudPrtHigh
                     If IPAMClient.Connected Then

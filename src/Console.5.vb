@@ -216,7 +216,7 @@ Partial Class Console
     Private Sub Device_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Device.MouseUp
 
         ' Snaps to the left dock position within 50 px of the edge. On the right it snaps within
-        ' Post3 px: with 1920 px and a 200 px Device, X>1673 snaps to 1723.
+        ' 47 px: with 1920 px and a 200 px Device, X>1673 snaps to 1723.
         If Me.Location.X < 50 Then
             Me.Left = -3
             If LargeConsole.Visible Then
@@ -224,7 +224,7 @@ Partial Class Console
                 LargeConsole.Left = Me.Left + Me.Width
             End If
         End If
-        If Me.Location.X > My.Computer.Screen.WorkingArea.Width - Device.Width - Post3 Then
+        If Me.Location.X > My.Computer.Screen.WorkingArea.Width - Device.Width - 47 Then
             Me.Left = My.Computer.Screen.WorkingArea.Width - Device.Width + 3
             If LargeConsole.Visible Then
                 LargeConsole.Left = Me.Left - LargeConsole.Width

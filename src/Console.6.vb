@@ -491,7 +491,7 @@ Partial Friend Class Console
                 IOkaartBuffer(W, X, 17) = 3000
 
                 IOkaartBuffer(W, X, 2) = "Geen"
-                IOkaartBuffer(W, X, InterfaceWebPort) = "Geen"
+                IOkaartBuffer(W, X, 18) = "Geen"
                 IOkaartBuffer(W, X, 9) = "Geen"
                 IOkaartBuffer(W, X, 11) = "Geen"
                 IOkaartBuffer(W, X, 13) = "Geen"
@@ -501,7 +501,7 @@ Partial Friend Class Console
 
         Next W
 
-        For V = 0 To RegelIndex
+        For V = 0 To 250
 
             ' Z takes 16 values, 9, 19, …, 159. Each block of 10 uses offsets +5, +6, +7 and
             ' +InterfaceWebPort, so LocatieBuffer's second bound must reach at least 159 plus the
@@ -659,13 +659,13 @@ PCAanmelden:
             Message(9) = 0
             Message(10) = DataLine
             Message(11) = 0
-            Message(Post7) = 0
+            Message(12) = 0
             Message(13) = 0
             Message(14) = 0
             Message(15) = 0
             Message(16) = 0
             Message(17) = 0
-            Message(InterfaceWebPort) = 0
+            Message(18) = 0
             Message(19) = 0
 
             'Verstuur deze IP aan de aangegeven Server

@@ -128,9 +128,9 @@ Partial Class Console
     ''' </summary>
     Public Sub RemoveCall(ByVal J As Integer)
         ' Removing row J shifts every later row up by one, stopping at the
-        ' first empty row. L runs up to PCInfo (249) and reads row L + 1, so
+        ' first empty row. L runs up to 249 and reads row L + 1, so
         ' the buffer needs at least 251 rows of 16 columns.
-        For L = J To PCInfo
+        For L = J To 249
 
             If WachtrijBuffer(L, 0) = "" Or WachtrijBuffer(L, 0) = Nothing Then
                 Exit For
@@ -141,10 +141,10 @@ Partial Class Console
             Next K
         Next L
 
-        ' After the shift, row RegelIndex (250) would still hold a copy of row
+        ' After the shift, row 250 would still hold a copy of row
         ' 249, so it is blanked to keep the end of the queue empty.
         For K = 0 To 15
-            WachtrijBuffer(RegelIndex, K) = Nothing
+            WachtrijBuffer(250, K) = Nothing
         Next K
 
         WachtrijPointer -= 1
@@ -274,7 +274,7 @@ Partial Class Console
 
         ' Redrawing the background first wipes the previous hands; otherwise old positions would
         ' stay visible.
-        Graph.DrawImage(Device.BackgroundImage, 0, 0, IORelayMasker, 457)
+        Graph.DrawImage(Device.BackgroundImage, 0, 0, 235, 457)
 
         Dim F As New Font("Arial", 21)
         Dim Br As SolidBrush = New SolidBrush(Color.DimGray)
@@ -287,7 +287,7 @@ Partial Class Console
         Graph.DrawString("LINDENVELD", FN, Br, 84, 195)
 
         Dim FA As New Font("Arial Narrow", 9), BrA As New SolidBrush(Color.ForestGreen)
-        Dim FU As New Font("Arial", 8), BrU As New SolidBrush(Color.FromArgb(Post10, Post10, Post10))
+        Dim FU As New Font("Arial", 8), BrU As New SolidBrush(Color.FromArgb(180, 180, 180))
         Graph.DrawString("Aangemeld: ", FA, BrA, 23, 306)
         Graph.DrawString(CurrentUserFullName, FU, BrU, 75, 308)
         F.Dispose() : Br.Dispose() : FN.Dispose() : FA.Dispose() : BrA.Dispose() : FU.Dispose() : BrU.Dispose()
@@ -395,7 +395,7 @@ Partial Class Console
         MaxIO = Config.IOGrid.RowCount - 2
 
         ' Array.Clear counts elements across both dimensions in row order, not rows.
-        Array.Clear(TempIOActive, 0, RegelIndex)
+        Array.Clear(TempIOActive, 0, 250)
 
         For X = 0 To Config.IOGrid.RowCount - 1
             TempIOActive(X, 0) = Config.IOGrid("IOActive", X).Value

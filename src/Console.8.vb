@@ -24,12 +24,12 @@ Partial Class Console
                 ' WaitDoevents(200).
                 WaitDoevents(Config.MouseDownDelay.Value * 10)
                 If Not ClientvsClientConnected Then
-                    ' 20-byte frame: byte 11 holds the station address, byte 12 (Post7) the
+                    ' 20-byte frame: byte 11 holds the station address, byte 12 the
                     ' command (3 on talk press, 4 on release), and bytes 8 and 9 the low and high
                     ' bytes of the audio port. CByte throws if CurPostAdress is outside 0 to 255.
                     Dim Frame As Byte() = New Byte(19) {205, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
                     Frame(11) = CByte(CurPostAdress)
-                    Frame(Post7) = 3
+                    Frame(12) = 3
                     Frame(8) = Variabelen.PCAudPrtLow
                     Frame(9) = Variabelen.PCAudPrtHigh
                     ' In half duplex the speakers are muted while talking, so the station's audio
@@ -161,7 +161,7 @@ Partial Class Console
                     Talk = False
                     Dim Frame As Byte() = New Byte(19) {205, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
                     Frame(11) = CByte(CurPostAdress)
-                    Frame(Post7) = 4
+                    Frame(12) = 4
                     Frame(8) = Variabelen.PCAudPrtLow
                     Frame(9) = Variabelen.PCAudPrtHigh
                     If IPAMClient.Connected Then
@@ -194,7 +194,7 @@ Partial Class Console
                             Talk = False
                             Dim Frame As Byte() = New Byte(19) {205, 0, 0, 0, 0, 0, 0, 0, 0, 0, DataLine, 0, 0, 0, 0, 0, 0, 0, 0, 0}
                             Frame(11) = CByte(CurPostAdress)
-                            Frame(Post7) = 4
+                            Frame(12) = 4
                             Frame(8) = Variabelen.PCAudPrtLow
                             Frame(9) = Variabelen.PCAudPrtHigh
                             If IPAMClient.Connected Then

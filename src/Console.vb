@@ -179,16 +179,16 @@ Partial Class Console
     Public Const ConnectTimeout As Integer = 1000
     
     '--- GLOBAL CONTROL BOOLEANS ------------:
-    Public TempIOActive(DataLine - 1, 2) As Boolean
+    Public TempIOActive(250, 2) As Boolean
 
     Dim MDownKey As Boolean = False
     Dim DDownKey As Boolean = False
     Public NoPLay As Boolean = False
     ''' <summary>
-    ''' With DataLine - 1 = 250 and 16 as upper bounds, this holds 251 rows and 17 columns (0 to
-    ''' 16). It is sized from DataLine the same way TempIOActive is.
+    ''' With 250 and 16 as upper bounds, this holds 251 rows and 17 columns (0 to 16), as many
+    ''' rows as TempIOActive.
     ''' </summary>
-    Public IntStatChange(DataLine - 1, 16) As Boolean
+    Public IntStatChange(250, 16) As Boolean
     Public LastIconButton4 As Boolean = False
     Private SubActive As Boolean = False
     Private ForceQuit As Boolean = False

@@ -18,7 +18,7 @@ Partial Class Console
             ' TCP port, UDP port and post from SPConnBuffer and jumps straight to DirectStart,
             ' skipping the clamp and the disable below. A sender without a Name member throws in
             ' this late-bound call, and the empty Catch lets it fall through to the normal steps.
-            If Microsoft.VisualBasic.Left(sender.name, Post7) = "SPButPicture" Then
+            If Microsoft.VisualBasic.Left(sender.name, 12) = "SPButPicture" Then
                 CurIP = SPConnBuffer(0)
                 CurTCP = Val(SPConnBuffer(1))
                 CurUDP = Val(SPConnBuffer(2))
@@ -204,7 +204,7 @@ DirectStart:
             Config.VolumeControl.SetPlayVolume(vcPlayDest.vcMasterSpeaker, Config.IntercomVolume.Value)
 
             ' Shortcut connects do not set FirstConnect.
-            If Microsoft.VisualBasic.Left(sender.name, Post7) <> "SPButPicture" Then FirstConnect = True
+            If Microsoft.VisualBasic.Left(sender.name, 12) <> "SPButPicture" Then FirstConnect = True
         End If
 
         If (ConnFlag = False) And (Choosemode = "CallList") Then
@@ -328,9 +328,9 @@ DirectStart:
                 Dim DataIndex As Integer
                 Dim VariableIndex As Integer
                 ' Every row from the selected one onward takes the contents of the row below it.
-                ' The shift stops at the first row with an empty column 0, so row PCInfo + 1 must
+                ' The shift stops at the first row with an empty column 0, so row 250 must
                 ' exist.
-                For DataIndex = DisplayGrid.CurrentCellAddress.Y To PCInfo
+                For DataIndex = DisplayGrid.CurrentCellAddress.Y To 249
                     If WachtrijBuffer(DataIndex, 0) = "" Then
                         Exit For
                     End If
@@ -341,7 +341,7 @@ DirectStart:
                 Next
 
                 For VariableIndex = 0 To 15
-                    WachtrijBuffer(RegelIndex, VariableIndex) = ""
+                    WachtrijBuffer(250, VariableIndex) = ""
                 Next
 
                 ' One call has left the queue, and an empty queue turns the call-list LED off.

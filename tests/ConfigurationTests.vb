@@ -1,7 +1,7 @@
 Imports BradeRio
 
 ''' <summary>
-''' The configuration, the user policies, the sign-on and the log (Config.2.vb, Login).
+''' The configuration, the user policies, the sign-on and the log (Config.SettingsAndLog.vb, Login).
 ''' </summary>
 Public Class ConfigurationTests
 

@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports BradeRio
 
 ''' <summary>
-''' The link with the main server, the interfaces and the I/O cards (Config.3.vb): frames sent to
+''' The link with the main server, the interfaces and the I/O cards (Config.Network.vb): frames sent to
 ''' the server, the data server, and the frames it receives. Location "Noord" / "Poort" with post 3
 ''' "Hek" comes from ConversationTests.OneLocation.
 ''' </summary>

@@ -7,7 +7,7 @@ Partial Class Console
 
     Delegate Sub UiDelegate(ByVal text As String)
 
-    Public Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Public Sub Console_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Me.Focus()
 
         If (e.KeyCode = Keys.M Or e.KeyCode = Keys.Space) Then
@@ -181,7 +181,7 @@ Partial Class Console
         End If
     End Sub
 
-    Public Sub Form1_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Public Sub Console_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         e.SuppressKeyPress = True
 
         Dim releaseTalk As Boolean = (e.KeyCode = Keys.M Or e.KeyCode = Keys.Space)
@@ -232,7 +232,7 @@ Partial Class Console
 
 
     Private Sub CallerButton_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles Me.PreviewKeyDown
-        ' Focus is kept on the grid or the form so that arrow keys and Enter reach Form1_KeyDown.
+        ' Focus is kept on the grid or the form so that arrow keys and Enter reach Console_KeyDown.
         If DisplayGrid.Visible Then DisplayGrid.Focus() Else Me.Focus()
     End Sub
 

@@ -432,19 +432,19 @@ Partial Public Class LargeConsole
 
         ' M, Space, C and D are forwarded only during a connection. Enter is forwarded only when
         ' not connected, in both intercom and client mode.
-        If e.KeyCode = Keys.M And ConnFlag Then Console.Form1_KeyDown(sender, New KeyEventArgs(Keys.M))
-        If e.KeyCode = Keys.Space And ConnFlag Then Console.Form1_KeyDown(sender, New KeyEventArgs(Keys.Space))
-        If e.KeyCode = Keys.C And ConnFlag Then Console.Form1_KeyDown(sender, New KeyEventArgs(Keys.C))
-        If e.KeyCode = Keys.D And ConnFlag Then Console.Form1_KeyDown(sender, New KeyEventArgs(Keys.D))
-        If e.KeyCode = Keys.Enter And Not ConnFlag Then Console.Form1_KeyDown(sender, New KeyEventArgs(Keys.Enter))
+        If e.KeyCode = Keys.M And ConnFlag Then Console.Console_KeyDown(sender, New KeyEventArgs(Keys.M))
+        If e.KeyCode = Keys.Space And ConnFlag Then Console.Console_KeyDown(sender, New KeyEventArgs(Keys.Space))
+        If e.KeyCode = Keys.C And ConnFlag Then Console.Console_KeyDown(sender, New KeyEventArgs(Keys.C))
+        If e.KeyCode = Keys.D And ConnFlag Then Console.Console_KeyDown(sender, New KeyEventArgs(Keys.D))
+        If e.KeyCode = Keys.Enter And Not ConnFlag Then Console.Console_KeyDown(sender, New KeyEventArgs(Keys.Enter))
     End Sub
 
     Private Sub AllKeysUp(ByVal sender As Object, ByVal e As KeyEventArgs)
 
-        If e.KeyCode = Keys.M And ConnFlag Then Console.Form1_KeyUp(sender, New KeyEventArgs(Keys.M))
-        If e.KeyCode = Keys.Space And ConnFlag Then Console.Form1_KeyUp(sender, New KeyEventArgs(Keys.Space))
-        If e.KeyCode = Keys.C And ConnFlag Then Console.Form1_KeyUp(sender, New KeyEventArgs(Keys.C))
-        If e.KeyCode = Keys.D And ConnFlag Then Console.Form1_KeyUp(sender, New KeyEventArgs(Keys.D))
+        If e.KeyCode = Keys.M And ConnFlag Then Console.Console_KeyUp(sender, New KeyEventArgs(Keys.M))
+        If e.KeyCode = Keys.Space And ConnFlag Then Console.Console_KeyUp(sender, New KeyEventArgs(Keys.Space))
+        If e.KeyCode = Keys.C And ConnFlag Then Console.Console_KeyUp(sender, New KeyEventArgs(Keys.C))
+        If e.KeyCode = Keys.D And ConnFlag Then Console.Console_KeyUp(sender, New KeyEventArgs(Keys.D))
 
     End Sub
 

@@ -9,7 +9,7 @@ Public Class Licenses
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles InfoOK.Click
+    Private Sub InfoOK_Click(sender As System.Object, e As System.EventArgs) Handles InfoOK.Click
         Me.Close()
 
     End Sub
